@@ -1,0 +1,128 @@
+Module modRMS_RAO_POLARMenuSelect
+
+    ''' <summary>
+    ''' Plot type 1 sets up an RMS chart and 2 a polar chart. SetPlot overwrites giMotLoad and
+    ''' giPlot, so anything that compares old and new values must run before it.
+    ''' </summary>
+    Sub RMS_MenuSelect(ByVal iWave As Integer, ByVal iNewMotLoad As Integer, ByVal iPlotType As Integer)
+        If iPlotType = 2 Then
+            gbPolarSpd = False
+        End If
+        EnableCombos(True, iPlotType)
+        giUniShort = iWave
+
+        GetComboState()
+        ResetChart(frmMain.C1Chart1)
+        SetLoadComboVis(False)
+        If iPlotType = 1 Then SetRmsControls("")
+        SetComboVis()
+
+        'create the new X Axed label and set the min and mac
+        If iNewMotLoad = 0 Then       'new plot is motion
+
+            frmMain.C1Chart1.ChartArea.Axes("X").Reversed = False
+            ' giMotLoad 0 and 1 are both motion plots, chosen by whether position 0 is selected;
+            ' loads use 2.
+            If giPos = 0 Then SetPlot(0, iPlotType)
+            If giPos <> 0 Then SetPlot(1, iPlotType)
+        Else  'new plot is loads
+
+            If frmMain.cboXAxis.SelectedIndex <> 2 Then frmMain.C1Chart1.ChartArea.Axes("X").Reversed = False
+            ' Must run before SetPlot, because MapResponse compares against the old giMotLoad and
+            ' giPlot that SetPlot replaces.
+            Call MapResponse(iNewMotLoad, iPlotType)
+
+            SetPlot(2, iPlotType)
+        End If
+
+        FillPositions(frmMain.cboPosition) 'added v5.06
+        If iPlotType = 2 Then SetPolar(frmMain.C1Chart1)
+        If iPlotType = 1 Then SetRMS(frmMain.C1Chart1)
+
+    End Sub
+
+    'this sub is used to map the response code when switcing back and forth between loads and motions
+    'varibale don't exist except for responses
+    'i.e.  heave response is the same for motions or motion/rudder motion/sway loads/heave loads but in the combo
+    'the location of heave loads slips between heave and sway
+    Sub MapResponse(ByVal iNewMotLoad As Integer, ByVal iPlotType As Integer)
+        Dim ik As Integer
+        ' Mapping runs only when staying on loads and switching to or from RAO (type 0), never for
+        ' type 3. Unlisted codes fall to 0.
+        If iNewMotLoad <> 2 Or giMotLoad <> 2 Then Exit Sub
+        If iPlotType = 3 Or giPlot = 3 Then Exit Sub
+        If iPlotType <> 0 And giPlot <> 0 Then Exit Sub
+
+        If iPlotType = 0 Then 'RAO have different map than rms
+            'change motion response code to heave load and set combo
+            If giResp = 0 Or giResp = 1 Then ik = 0
+            If giResp = 2 Or giResp = 3 Then ik = 1
+            If giResp = 6 Or giResp = 7 Then ik = 2
+            If giResp = 8 Or giResp = 9 Then ik = 3
+            If giResp = 4 Or giResp = 5 Then ik = 4
+            CkSetCombo(giPos, frmMain.cboStation)
+        Else
+            If giResp = 0 Then ik = 0
+            If giResp = 1 Then ik = 2
+            If giResp = 2 Then ik = 6
+            If giResp = 3 Then ik = 8
+            If giResp = 4 Then ik = 4
+
+            CkSetCombo(frmMain.cboStation.SelectedIndex, frmMain.cboPosition)
+        End If
+
+        SetComboItem(frmMain.cboResp, ik)
+        giResp = ik
+
+    End Sub
+
+    Sub CkSetCombo(ByVal iSet As Integer, ByRef cboToSet As ComboBox)
+        ' A -1 (no selection), or an index at or past the last item, selects item 0.
+        If iSet <> -1 And iSet < cboToSet.Items.Count - 1 Then
+            SetComboItem(cboToSet, iSet)
+        Else
+            SetComboItem(cboToSet, 0)
+        End If
+    End Sub
+
+    Sub RAO_MenuSelect(ByVal iMagPhase As Integer, ByVal iNewMotLoad As Integer)
+        Dim iXaxisTemp As Integer
+
+        ' Motions read the X axis choice before item 4 is removed from the combo.
+        If iNewMotLoad = 0 Then giXaxis = frmMain.cboXAxis.SelectedIndex
+
+        EnableCombos(True, 0)
+
+        'don't allow frequency plot for loads yet
+        If iNewMotLoad = 0 Then
+            SetLoadComboVis(False)
+            RemoveComboItem(frmMain.cboXAxis, 4)
+        Else
+            SetLoadComboVis(True)
+        End If
+
+        'temporary reset X axis variable to preserve it
+        iXaxisTemp = giXaxis
+
+        If giMagPhs <> iMagPhase Then radNewClickRoutine()
+
+        giMagPhs = iMagPhase   'set giMagPhs after the radNewClick to what it was
+        'map the response
+        MapResponse(iNewMotLoad, 0)
+
+        'create the new X Axed label and set the min and mac
+        SetPlot(iNewMotLoad, 0)
+        SetRAO(frmMain.C1Chart1)
+
+        giXaxis = iXaxisTemp
+        ' The restored choice may no longer exist after item 4 was removed, so an out-of-range
+        ' index falls back to 0.
+        If giXaxis < 0 Or giXaxis > frmMain.cboXAxis.Items.Count - 1 Then
+            giXaxis = 0
+        End If
+        frmMain.cboXAxis.SelectedIndex = giXaxis
+
+    End Sub
+
+
+End Module

@@ -234,7 +234,7 @@ On Error GoTo 0
             Next j
             gbFP0 = True
             FileGet(iFnum, gfDum)
-            If iDummy Then gbFP0 = False
+            If gfDum <> 0 Then gbFP0 = False
 
             FileClose(iFnum)
             giDataSource = SHIPMO7

@@ -195,7 +195,7 @@ Module modSettingFormControls
         With frmMain
             .cboSeaState.Items.Clear()
 
-            For i = 0 To giNsp - 1
+            For i = 0 To giNsea - 1
                 .cboSeaState.Items.Add("h=" & gfHsw(i) & ", " & "t=" & gfTsw(i))
             Next
             SetComboItem(.cboSeaState, 0)
@@ -290,6 +290,7 @@ Module modSettingFormControls
         Dim i As Integer
         ' Indices are removed from the top down so the lower ones stay valid. Indices past the end
         ' raise errors that are ignored, and only the first 22 items are removed.
+        gbIgnoreEvent = True
         For i = 21 To 0 Step -1
             cboPosition.Items.RemoveAt(i)
         Next
@@ -298,6 +299,7 @@ Module modSettingFormControls
         frmMain.cboXAxis.Items.RemoveAt(4)
         frmMain.cboXAxis.Items.RemoveAt(3)
         frmMain.cboXAxis.Items.RemoveAt(2)
+        gbIgnoreEvent = False
         On Error GoTo 0
 
     End Sub
@@ -395,9 +397,8 @@ Module modSettingFormControls
 
         'this sub checks if selected text exists in combo, then removes the item
         Dim sSelect As String = cboName.SelectedText
-        ' Nothing is removed unless the edit box has highlighted text. ItemNo must be a valid
-        ' index.
-        If sSelect = "" Then Exit Sub
+        ' Nothing is removed unless the edit box has highlighted text and item ItemNo exists.
+        If sSelect = "" Or ItemNo >= cboName.Items.Count Then Exit Sub
         cboName.Items.RemoveAt(ItemNo)
 
     End Sub

@@ -14,6 +14,13 @@ Module modTestHelpers
         Return f
     End Function
 
+    ''' <summary>
+    ''' A click as the user gives it: a check box toggles and raises Click.
+    ''' </summary>
+    Sub ClickOn(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     Function Series(ByVal f As frmMain, ByVal i As Integer) As C1.Win.C1Chart.ChartDataSeries
         Return f.C1Chart1.ChartGroups(0).ChartData(i)
     End Function

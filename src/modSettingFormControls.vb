@@ -344,14 +344,14 @@ Module modSettingFormControls
                     .mnuRMSMotionShort.Enabled = False
                 End If
                 If glIspec > 4 Then 'for LAMP Multidirectional RAO files
-                    .mnuPolarLoadShort.Text = "Motions at Positions - Directional Seas"
+                    .mnuPolarLoadUni.Text = "Loads at Positions - Directional Seas"
                     .mnuPolarMotionUni.Text = "Motions at Positions - Directional Seas"
-                    .mnuRMSLoadUni.Text = "Motions at Positions - Directional Seas"
+                    .mnuRMSLoadUni.Text = "Loads at Positions - Directional Seas"
                     .mnuRMSMotionUni.Text = "Motions at Positions - Directional Seas"
                 Else
-                    .mnuPolarLoadUni.Text = "Motions at Positions - Unidirectional Seas"
+                    .mnuPolarLoadUni.Text = "Loads at Positions - Unidirectional Seas"
                     .mnuPolarMotionUni.Text = "Motions at Positions - Unidirectional Seas"
-                    .mnuRMSLoadUni.Text = "Motions at Positions - Unidirectional Seas"
+                    .mnuRMSLoadUni.Text = "Loads at Positions - Unidirectional Seas"
                     .mnuRMSMotionUni.Text = "Motions at Positions - Unidirectional Seas"
                 End If
                 ' These entries exist only for giDataSource = 1. ClearPositions removes them

@@ -53,6 +53,9 @@ Public Class FormControlsTests
         f = StartPlotmo(0, "REGULAR")
         Assert.False(f.mnuRMSMotionUni.Enabled Or f.mnuRMSLoadUni.Enabled)
         Assert.True(f.mnuPolarMotionUni.Enabled)
+        Assert.Equal("Loads at Positions - Unidirectional Seas", f.mnuRMSLoadUni.Text)
+        f = StartPlotmo(0, "TENPARAMETER")
+        Assert.Equal({"Motions at Positions - Directional Seas", "Loads at Positions - Directional Seas"}, {f.mnuPolarMotionUni.Text, f.mnuPolarLoadUni.Text})
         giNstLoad = 0
         modSettingFormControls.SetMenuSelections()
         Assert.False(f.mnuRAOLoadMag.Enabled Or f.mnuRAOLoadPhase.Enabled Or f.mnuPolarLoadUni.Enabled)

@@ -95,7 +95,7 @@ Public Class JobTests
         f.cboTimeBase.SelectedIndex = 1
         f.cboSeaState.SelectedIndex = 1
         Assert.Equal("Degrees/sec.", f.lblTimeBaseUnits.Text)
-        Assert.Equal(Value(1, 1, 1, 3, 4), Series(f, 0).Y(4), 3)
+        Assert.Equal(Value(1, 1, 3, 1, 4), Series(f, 0).Y(4), 3)
         f.cboPosition.SelectedIndex = 2
         f.cboResp.SelectedIndex = 1
         Assert.Equal("Lateral", f.cboResp.Text)
@@ -139,6 +139,10 @@ Public Class JobTests
         f.cboPosition.SelectedIndex = 2
         Assert.StartsWith("RMS Motions @ Position 2", f.txtTitle2.Text)
         Assert.Equal(Value(0, 1, 1, 0, 7), Series(f, 0).Y(7), 3)
+        f = StartPlotmo(30)
+        f.mnuRMSMotionShort.PerformClick()
+        Assert.Equal("RMS Motions at the CG in Short-Crested Seas at 5 kt", f.txtTitle2.Text)
+        Assert.Equal(Value(0, 0, 0, 0, 7), Series(f, 0).Y(7), 3)
     End Sub
 
     <Fact>
@@ -178,6 +182,10 @@ Public Class JobTests
         f.cboSpeed.SelectedIndex = 2
         Assert.Equal({"10 kt", "15 kt"}, Enumerable.Range(0, 2).Select(Function(i) Series(f, i).Label))
         Assert.Equal(Value(2, 0, 0, 0, 6), Series(f, 1).Y(6), 3)
+        f.mnuPolarLoadUni.PerformClick()
+        f.cboPosition.SelectedIndex = 1
+        Assert.Equal(NSP, SeriesCount(f))
+        Assert.Equal(Value(2, 0, 1, 0, 6) / 1000, Series(f, 2).Y(6), 4)
     End Sub
 
     <Fact>

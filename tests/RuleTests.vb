@@ -23,7 +23,7 @@ Public Class FileIOTests
         Assert.Equal(10000 * 9 * 1, gfStillBend(9))
         Assert.Equal(Value(2, 0, 7, 9, 11), gfRaoAmp(2, 11, 7, 9))
         Assert.Equal(Phase(Value(2, 4, 4, 9, 11)), gfRaoLoadPhs(2, 11, 4, 4, 9))
-        Assert.Equal(Value(2, 1, 2, 7, 11), gfRms(2, 1, 2, 7, 11))
+        Assert.Equal(Value(2, 1, 7, 2, 11), gfRms(2, 1, 2, 7, 11))
         Assert.Equal(Value(2, 1, 1, 20, 11), gfRmsx(2, 1, 20, 1, 11))
         Assert.Equal(Value(2, 1, 4, 9, 11), gfRmsLoad(2, 1, 9, 4, 11))
         Assert.True(gbFP0)

@@ -14,7 +14,7 @@
 ' (all from 0), so 12305.07 is a = 1, b = 2, c = 3, d = 5, e = 7:
 '   motion RAO amplitude  Value(speed, 0, response, frequency, heading)
 '   load RAO amplitude    Value(speed, component, station, frequency, heading)
-'   RMS                   Value(speed, sea state, time base, response, heading)
+'   RMS                   Value(speed, sea state, response, time base, heading)
 '   RMS at positions      Value(speed, sea state, position, column, heading)
 '   RMS loads             Value(speed, sea state, station, response, heading)
 ' Each phase is Phase(amplitude) = (amplitude Mod 360) - 180. Still water at station i: weight
@@ -139,34 +139,30 @@ Public Module modShipmo
                 If Trim(sSpectrum) <> "REGULAR" Then
                     For k = 0 To NSEA - 1
                         Field(w, "RMS", 36)
-                        For m = 0 To 2
-                            For l = 0 To 7
-                                For j = 0 To NSD - 1
-                                    w.Write(Value(i, k, m, l, j))
-                                Next j
-                            Next l
-                        Next m
+                        Block(w, i, k, 3, 8)
                         Field(w, "RMS AT POSITIONS", 54)
-                        For m = 0 To 20
-                            For l = 0 To NPOS - 1
-                                For j = 0 To NSD - 1
-                                    w.Write(Value(i, k, l, m, j))
-                                Next j
-                            Next l
-                        Next m
+                        Block(w, i, k, 21, NPOS)
                         Field(w, "RMS LOADS", 32)
-                        For m = 0 To 9
-                            For l = 0 To NSTLOAD - 1
-                                For j = 0 To NSD - 1
-                                    w.Write(Value(i, k, l, m, j))
-                                Next j
-                            Next l
-                        Next m
+                        Block(w, i, k, 10, NSTLOAD)
                     Next k
                 End If
             Next i
             w.Write(fFlag)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' A sea-state block: iOuter columns outermost, then iInner rows, then headings.
+    ''' </summary>
+    Private Sub Block(ByVal w As IO.BinaryWriter, ByVal iSpeed As Integer, ByVal iSea As Integer, ByVal iOuter As Integer, ByVal iInner As Integer)
+        Dim j, l, m As Integer
+        For m = 0 To iOuter - 1
+            For l = 0 To iInner - 1
+                For j = 0 To NSD - 1
+                    w.Write(Value(iSpeed, iSea, l, m, j))
+                Next j
+            Next l
+        Next m
     End Sub
 
     Private Sub Pair(ByVal w As IO.BinaryWriter, ByVal fAmp As Single)

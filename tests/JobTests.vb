@@ -136,9 +136,10 @@ Public Class JobTests
         Next j
         Assert.Equal(360, Series(f, 0).X(NSD))
         Assert.Equal(Value(0, 1, 0, 0, 0), Series(f, 0).Y(NSD), 3)
-        f.cboPosition.SelectedIndex = 2
-        Assert.StartsWith("RMS Motions @ Position 2", f.txtTitle2.Text)
-        Assert.Equal(Value(0, 1, 1, 0, 7), Series(f, 0).Y(7), 3)
+        f.cboPosition.SelectedIndex = f.cboPosition.Items.IndexOf("Position 1")
+        f.cboResp.SelectedIndex = 1
+        Assert.StartsWith("RMS Motions @ Position 1", f.txtTitle2.Text)
+        Assert.Equal(Value(0, 1, 0, 5, 7), Series(f, 0).Y(7), 3)
         f = StartPlotmo(30)
         f.mnuRMSMotionShort.PerformClick()
         Assert.Equal("RMS Motions at the CG in Short-Crested Seas at 5 kt", f.txtTitle2.Text)

@@ -1,5 +1,3 @@
-Imports Shipmo.modShipmo
-
 ''' <summary>
 ''' One test a job of ../shared/JOBS.md, through frmMain's default instance as the program joins it.
 ''' </summary>

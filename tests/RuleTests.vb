@@ -1,5 +1,3 @@
-Imports Shipmo.modShipmo
-
 ''' <summary>
 ''' The rules the jobs rest on, by module.
 ''' </summary>

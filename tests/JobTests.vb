@@ -197,6 +197,9 @@ Public Class JobTests
         Assert.Equal(100 + 10 * 3, Series(f, 0).Y(3))
         Assert.Equal("Buoyancy-Weight (tonnes)", Series(f, 4).Label)
         Assert.Equal(20, Series(f, 4).Y(3))
+        Assert.Equal("Shear / 1.00E+02 (N)", Series(f, 2).Label)
+        Assert.Equal("Bending / 1.00E+04 (N-m)", Series(f, 3).Label)
+        Assert.Equal(1000 * (3 - 5) / 100, Series(f, 2).Y(3))
         Assert.True(Axis(f, "X").Reversed)
     End Sub
 

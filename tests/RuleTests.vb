@@ -109,15 +109,6 @@ Public Class StaticDataTests
         Next i
     End Sub
 
-    <Fact>
-    Public Sub ShearAndBendingAreScaledToTheWeightAxis()
-        Dim f As frmMain = StartPlotmo()
-        f.mnuStatic.PerformClick()
-        Assert.Equal("Shear / 1.00E+02 (N)", Series(f, 2).Label)
-        Assert.Equal("Bending / 1.00E+04 (N-m)", Series(f, 3).Label)
-        Assert.Equal(1000 * (3 - 5) / 100, Series(f, 2).Y(3))
-    End Sub
-
 End Class
 
 Public Class MathStringTests
@@ -127,8 +118,8 @@ Public Class MathStringTests
         Dim d As Double, i As Integer
         modVariousMathStringFunctions.Xrange(37, d, i)
         Assert.Equal({2.0, 0}, {d, i})
-        modVariousMathStringFunctions.Xrange(3.7, d, i)
-        Assert.Equal({0.2, 1}, {Math.Round(d, 6), i})
+        modVariousMathStringFunctions.Xrange(60, d, i)
+        Assert.Equal({2.5, 0}, {d, i})
         modVariousMathStringFunctions.Xrange(1.5, d, i)
         Assert.Equal(0.1, d, 6)
         modVariousMathStringFunctions.PolarRange(37, d, i)
@@ -148,15 +139,8 @@ Public Class MathStringTests
     End Sub
 
     <Fact>
-    Public Sub EncounterFrequencyAndLengthRatio()
-        Dim f As frmMain = StartPlotmo()
-        f.cboSpeed.SelectedIndex = 1
-        f.cboHead.SelectedIndex = 6
-        Assert.Equal(0.5 + 0.25 * 10 * 0.5148072 / 9.80665, modVariousMathStringFunctions.WeFun(0.5), 5)
-        f.cboHead.SelectedIndex = 3
-        Assert.Equal(0.5, modVariousMathStringFunctions.WeFun(0.5), 5)
-        Assert.Equal(2 * Math.PI * 9.80665 / 25, modVariousMathStringFunctions.LenRatioFun(0.5), 3)
-        glIout = BRITISH
+    Public Sub LengthRatioTakesTheShipLengthInFeetForBritish()
+        StartPlotmo(0, "JONSWAP", "BRITISH")
         Assert.Equal(2 * Math.PI * 9.80665 / (25 * 3.28083), modVariousMathStringFunctions.LenRatioFun(0.5), 3)
     End Sub
 

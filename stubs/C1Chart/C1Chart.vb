@@ -38,7 +38,7 @@ Public Enum PrintScaleEnum
 End Enum
 
 ''' <summary>
-''' The chart: a header, a legend, one area with the X and Y axes, and chart groups whose first
+''' The chart: a header, a legend, one area with the X and Y axes, and one chart group that
 ''' holds the series that are drawn.
 ''' </summary>
 Public Class C1Chart
@@ -313,7 +313,7 @@ Public Class GridLines
 End Class
 
 Public Class ChartGroups
-    Private ReadOnly mGroups() As ChartGroup = {New ChartGroup, New ChartGroup}
+    Private ReadOnly mGroups() As ChartGroup = {New ChartGroup}
 
     Default Public ReadOnly Property Item(ByVal i As Integer) As ChartGroup
         Get

@@ -127,12 +127,13 @@ Public Class frmMain
         ' remove the quotes around quoted strings in the command line string
         Dim s As String = sLine
         If s.Contains("""") Then
-            s = s.Replace("""", " ")
+            s = s.Replace("""", "")
             sLine = s
         End If
         lExt = InStr(UCase(sLine), ".PL7") + InStr(UCase(sLine), ".BIN")
 
-        lSpace = 1
+        ' The separator is looked for after the extension, so spaces in a path stay in the file name.
+        lSpace = lExt + 1
         ' InStr returns 0 when nothing is found, so the sum is the position of whichever separator
         ' is present. For "a.bin v3", j is 6, sFile is "a.bin" and msVer is " v3", keeping the
         ' leading space.

@@ -51,7 +51,7 @@ Module modRMS_RAO_POLARMenuSelect
         ' type 3. Unlisted codes fall to 0.
         If iNewMotLoad <> 2 Or giMotLoad <> 2 Then Exit Sub
         If iPlotType = 3 Or giPlot = 3 Then Exit Sub
-        If iPlotType <> 0 And giPlot <> 0 Then Exit Sub
+        If iPlotType <> 0 And giPlot <> 0 Or iPlotType = 0 And giPlot = 0 Then Exit Sub
 
         If iPlotType = 0 Then 'RAO have different map than rms
             'change motion response code to heave load and set combo
@@ -77,8 +77,8 @@ Module modRMS_RAO_POLARMenuSelect
     End Sub
 
     Sub CkSetCombo(ByVal iSet As Integer, ByRef cboToSet As ComboBox)
-        ' A -1 (no selection), or an index at or past the last item, selects item 0.
-        If iSet <> -1 And iSet < cboToSet.Items.Count - 1 Then
+        ' A -1 (no selection), or an index past the last item, selects item 0.
+        If iSet <> -1 And iSet < cboToSet.Items.Count Then
             SetComboItem(cboToSet, iSet)
         Else
             SetComboItem(cboToSet, 0)

@@ -227,7 +227,7 @@ Module modSettingChartComponents
                     frmMain.txtTitle2.Text = frmMain.txtTitle2.Text & " @ W freq=" & frmMain.cboFreq.SelectedItem.ToString
                 End If
                 If frmMain.cboXAxis.SelectedIndex <> 4 Then
-                    frmMain.txtTitle2.Text = frmMain.txtTitle2.Text & " @ " & frmMain.cboFreq.SelectedItem.ToString
+                    frmMain.txtTitle2.Text = frmMain.txtTitle2.Text & " @ " & frmMain.cboStation.SelectedItem.ToString
                 End If
             End If
 

@@ -686,7 +686,9 @@ Module modSettingFormControls
                     .ChartData(0).Label = sHeadLabel
                 End If
                 If giPlot = 2 Then
-                    frmMain.txtTitle2.Text = "RMS Motions @ " & sPosLabel & " in " & sUniShort & " Seas with " & sSeaStLabel
+                    If giMotLoad = 2 Then frmMain.txtTitle2.Text = "RMS Loads @ "
+                    If giMotLoad <> 2 Then frmMain.txtTitle2.Text = "RMS Motions @ "
+                    frmMain.txtTitle2.Text = frmMain.txtTitle2.Text & sPosLabel & " in " & sUniShort & " Seas with " & sSeaStLabel
                     .ChartData(0).Label = sSpeedLabel
                 End If
             End If

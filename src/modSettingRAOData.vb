@@ -179,6 +179,8 @@ Sub EncounterFreq(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
     End If
 
     iPassStation = frmMain.cboStation.SelectedIndex
+    ' As in the other setters, a -1 selection would fall outside the arrays, so nothing is plotted.
+    If giSpeed = -1 Or giHead = -1 Or giResp = -1 Or giMotLoad = 2 And iPassStation = -1 Then Exit Sub
 
     For iFreqPassCntr = 1 To giNw
 

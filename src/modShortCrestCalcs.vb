@@ -48,8 +48,9 @@ Module modShortCrestCalcs
         ' spread loop asks for. fYY has 44 slots, so giNsd must stay at or below 41.
         iRows = giNsd + 3
         ' With headings 0, 30, ..., 330, fYY becomes -30, 0, ..., 330, 360, 390. iPsdirIndex
-        ' points each knot back to the heading whose response it takes.
-        If gfPsdir(0) = 0 Then
+        ' points each knot back to the heading whose response it takes. Headings in descending order
+        ' take the Else branch, which reads them from the last to the first.
+        If gfPsdir(0) < gfPsdir(giNsd - 1) Then
             fYY(0) = gfPsdir(giNsd - 1) - 360
             iPsdirIndex(0) = giNsd - 1
             For j1 = 1 To giNsd
@@ -64,8 +65,8 @@ Module modShortCrestCalcs
             fYY(0) = gfPsdir(0) - 360
             iPsdirIndex(0) = 0
             For j1 = 1 To giNsd
-                fYY(j1) = gfPsdir(giNsd + 1 - j1)
-                iPsdirIndex(j1) = giNsd + 1 - j1
+                fYY(j1) = gfPsdir(giNsd - j1)
+                iPsdirIndex(j1) = giNsd - j1
             Next j1
             fYY(giNsd + 1) = 360 + gfPsdir(giNsd - 1)
             fYY(iRows - 1) = 360 + gfPsdir(giNsd - 2)

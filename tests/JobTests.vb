@@ -19,6 +19,13 @@ Public Class JobTests
             Assert.Equal(0.2 + 0.1 * l, Series(f, 0).X(l), 5)
             Assert.Equal(Value(0, 0, 0, l, 0), Series(f, 0).Y(l), 3)
         Next l
+        ' A path with a space comes quoted on the command line.
+        Dim sFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "Plotmo data", "Sample.PL7")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(sFile))
+        WriteFile(sFile, 30)
+        Dim oParse As Reflection.MethodInfo = GetType(frmMain).GetMethod("ParseCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        RunClosingMessageBoxes(f, Sub() oParse.Invoke(f, {"""" & sFile & """"}))
+        Assert.Equal(30, gfAngle)
     End Sub
 
     <Fact>
@@ -45,6 +52,7 @@ Public Class JobTests
         f.cboStation.SelectedIndex = 2
         f.cboResp.SelectedIndex = 1
         Assert.Equal("Load Magnitude (Non-dimensional)", Axis(f, "Y").Text)
+        Assert.Equal("RAO Frequency Response in Regular Waves @ Station 5", f.txtTitle2.Text)
         For l As Integer = 0 To NW - 1
             Assert.Equal(Value(0, 1, 2, l, 0), Series(f, 0).Y(l), 3)
         Next l

@@ -21,6 +21,22 @@ Module modTestHelpers
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' Runs a step that may stop at a message box. A box still open after two seconds is closed, so
+    ''' the test fails on its checks instead of waiting for a click.
+    ''' </summary>
+    Sub RunClosingMessageBoxes(ByVal f As frmMain, ByVal oStep As Action)
+        Using t As New Timer With {.Interval = 2000}
+            AddHandler t.Tick, Sub()
+                                   For Each o As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                       If o IsNot f Then o.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            oStep()
+        End Using
+    End Sub
+
     Function Series(ByVal f As frmMain, ByVal i As Integer) As C1.Win.C1Chart.ChartDataSeries
         Return f.C1Chart1.ChartGroups(0).ChartData(i)
     End Function

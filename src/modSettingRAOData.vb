@@ -241,7 +241,7 @@ Sub WaveFreq(ByVal iFlag As Integer, ByRef chrtMainChart As C1.Win.C1Chart.C1Cha
         If iFlag = 1 Then
             ' Scale factor is sqrt(L/g) with standard gravity, making the axis omega*sqrt(L/g);
             ' for L = 100 m it is about 3.19 s, so 0.5 rad/s plots at about 1.60.
-            fWave = Sqrt(MetricDistance(gfShipL) / 9.80665)
+            fWave = Sqrt(MetricDistance(gfShipL) / GEE)
             .ChartArea.Axes("X").Text = "Non-Dimensional Wave Frequency"
         Else
             fWave = 1

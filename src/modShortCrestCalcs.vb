@@ -41,7 +41,7 @@ Module modShortCrestCalcs
         fDirRes = fDirInc / fPositionSpread
         iNdIn = CInt(Int(2.001 / fDirRes - 1))
         For j1 = 1 To iNdIn
-            fSta(j1 - 1) = fDirRes * Math.Cos(1.5707963 * (j1 * fDirRes - 1)) ^ 2
+            fSta(j1 - 1) = fDirRes * Math.Cos(HPI * (j1 * fDirRes - 1)) ^ 2
         Next j1
 
         ' One wrapped knot goes below 0 and two go above 360, so the spline covers every angle the

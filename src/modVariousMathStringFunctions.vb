@@ -13,7 +13,7 @@ Module modVariousMathStringFunctions
     ''' </summary>
     Function MetricDistance(ByVal value As Single) As Single
         If glIout = 0 Then
-            MetricDistance = CSng(value * 3.28083)
+            MetricDistance = CSng(value * FtoM)
         Else
             MetricDistance = value
         End If
@@ -23,7 +23,7 @@ Module modVariousMathStringFunctions
         If dVal1 > dVmax Then dVmax = dVal1
     End Sub
     Public Function LenRatioFun(ByVal w As Double) As Double
-        LenRatioFun = 61.61699919265674 / (MetricDistance(gfShipL) * w * w)
+        LenRatioFun = 2 * PI * GEE / (MetricDistance(gfShipL) * w * w)
     End Function
     ''' <summary>
     ''' Encounter frequency is w - w^2 U cos(heading) / g. Example: w = 0.5 at 10 knots and heading
@@ -38,8 +38,8 @@ Module modVariousMathStringFunctions
         End If
         dSpeed = CSng(dSpeed * 0.5148072)           'Knots to Meter/Sec
         dHead = CSng(frmMain.cboHead.SelectedItem.ToString)
-        dHead = CSng(Math.Cos(0.01745329237161969 * dHead))
-        dTerm = CSng(dHead * dSpeed * dVal * dVal / 9.80665)
+        dHead = CSng(Math.Cos(DtoRad * dHead))
+        dTerm = CSng(dHead * dSpeed * dVal * dVal / GEE)
         WeFun = dVal - dTerm
         Exit Function
     End Function

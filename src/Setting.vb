@@ -31,7 +31,7 @@ Module modSettingRMSData
             Call AddANewDataSeries(chrtMainChart, glNPlots)
 
             Dim i As Integer
-            If giMotLoad = 2 And giXaxis = 1 Then  'special case for stationwise axial loads
+            If giMotLoad = LOADS And giXaxis = 1 Then  'special case for stationwise axial loads
                 chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).PointData.Length = giNstLoad
                 For i = 1 To giNstLoad
                     chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).X(i - 1) = gfXstLoad(i - 1)
@@ -57,9 +57,9 @@ Module modSettingRMSData
         End If
 
 
-        ' Unidirectional seas, or source 1, read stored RMS values. Short-crested seas from source
-        ' 0 are computed by CalcShort.
-        If giUniShort = 0 Or giDataSource = 1 Then
+        ' Unidirectional seas, or SHIPMO7 files, read stored RMS values. Short-crested seas from
+        ' SHIPMO6 files are computed by CalcShort.
+        If giUniShort = UNIDIR Or giDataSource = SHIPMO7 Then
             Call SetYRmsUni(chrtMainChart)
         Else
             Call SetYRmsScr(chrtMainChart)
@@ -74,19 +74,19 @@ Module modSettingRMSData
 
         ' In per-speed polar mode each series is one speed, and glNPlots counts from 1, so the
         ' third series plots speed index 2.
-        If giPlot = 2 And Not gbPolarSpd Then giSpeed = glNPlots - 1 '(NOTE: glnplots starts at 1 not 0)
+        If giPlot = POLAR And Not gbPolarSpd Then giSpeed = glNPlots - 1 '(NOTE: glnplots starts at 1 not 0)
         ' Any unselected combo (-1) leaves the Y data of this series untouched.
         If giSpeed = -1 Or giSea = -1 Or giResp = -1 Or giTime = -1 Then Exit Sub
 
-        If giUniShort = 0 Then
+        If giUniShort = UNIDIR Then
             sx = " in Unidirectional Seas"
             If glIspec > 4 Then sx = " in Directional Seas"
         End If
-        If giUniShort = 1 Then sx = " in Short-Crested Seas"
+        If giUniShort = SHCREST Then sx = " in Short-Crested Seas"
 
         Call SetYdefaults(chrtMainChart, 1)
 
-        If giMotLoad = 2 Then 'RMS loads specified
+        If giMotLoad = LOADS Then 'RMS loads specified
             If giXaxis = 0 Then
                 If gbFP0 Then
                     For idir = 0 To giNsd - 1
@@ -122,7 +122,7 @@ Module modSettingRMSData
                 Call SetAxis("Y", 0.0, gfYMax, giNstLoad, chrtMainChart)
             End If
         Else
-            If giPos = 0 Then   'RMS motions
+            If giPos = CG Then   'RMS motions
                 For idir = 0 To giNsd - 1
                     Call SetYdata(idir, gfRms(giSpeed, giSea, giTime, giResp, idir), chrtMainChart)
                 Next idir
@@ -146,12 +146,12 @@ Module modSettingRMSData
     Private Sub SetYRmsScr(ByRef chrtMainChart As C1Chart)
         Dim idir As Integer
 
-        If giPlot = 2 And Not gbPolarSpd Then giSpeed = glNPlots - 1 '(NOTE: glnplots starts at 1 not 0)
+        If giPlot = POLAR And Not gbPolarSpd Then giSpeed = glNPlots - 1 '(NOTE: glnplots starts at 1 not 0)
         If giSpeed = -1 Or giSea = -1 Or giResp = -1 Or giTime = -1 Then Exit Sub
 
         Call SetYdefaults(chrtMainChart, 1)
 
-        If giPos = 0 Then
+        If giPos = CG Then
             Call CalcShort(giSpeed, giSea, giTime, giResp, True)
             frmMain.txtTitle2.Text = "RMS Motions at the CG in Short-Crested Seas"
         Else
@@ -181,13 +181,13 @@ Module modSettingRMSData
             End If
 
             'Pick the right indexing depending on ShipM version
-            If giDataSource = 0 Then l = giRmsx6(giResp)
+            If giDataSource = SHIPMO6 Then l = giRmsx6(giResp)
             ' Only sources 0 and 1 pick a base column. Any other source leaves l at 0.
-            If giDataSource = 1 Then l = giRmsx7(giResp)
+            If giDataSource = SHIPMO7 Then l = giRmsx7(giResp)
 
             'the parameters at different h/2 must be addressed here
             If giResp < 3 Then
-                ' Responses 0-2 keep time bases 0-2 in consecutive columns. Source 1, response 1,
+                ' Responses 0-2 keep time bases 0-2 in consecutive columns. SHIPMO7, response 1,
                 ' time base 2 gives 5 + 2 = 7.
                 If giTime < 3 Then l = l + giTime
                 'response parameters are only at 1st order. Reset
@@ -197,7 +197,7 @@ Module modSettingRMSData
                 If giTime < 2 Then l = l + giTime 'readjust
                 If giTime > 1 Then Call SetComboItem(.cboTimeBase, 0)
             ElseIf giResp < 8 Then
-                ' Responses 4-7 start at time base 2. Source 1, response 4, time base 3 gives 9 +
+                ' Responses 4-7 start at time base 2. SHIPMO7, response 4, time base 3 gives 9 +
                 ' 1 = 10.
                 If giTime > 1 Then l = l + giTime - 2 'readjust
                 ' l stays at the base column, which matches the time base 2 the combo is forced
@@ -222,7 +222,7 @@ Module modSettingRMSData
 
         'for Fcb format
         giRmsx6(0) = 0
-        ' Only giRmsx6 sets entry 10, so response 10 has a base column only for source 0.
+        ' Only giRmsx6 sets entry 10, so response 10 has a base column only for SHIPMO6.
         giRmsx6(1) = 6
         giRmsx6(2) = 14
         giRmsx6(3) = 3
@@ -258,8 +258,8 @@ Module modSettingRMSData
         Dim spd As Long
         iSpeed = 1
         iHd = 1
-        ' giPlot = 2 makes SetYRmsUni and SetYRmsScr take the speed from the series count.
-        giPlot = 2   'polar plots associated with leftmost menu option -- see frmmain_load
+        ' giPlot = POLAR makes SetYRmsUni and SetYRmsScr take the speed from the series count.
+        giPlot = POLAR   'polar plots associated with leftmost menu option -- see frmmain_load
 
         chrtMainChart.ChartGroups(0).ChartType = C1.Win.C1Chart.Chart2DTypeEnum.Radar
         chrtMainChart.Header.Visible = True
@@ -305,7 +305,7 @@ Module modSettingRMSData
 
 
             Call GetComboState()
-            If giMotLoad = 2 Then .cboHead.Enabled = False
+            If giMotLoad = LOADS Then .cboHead.Enabled = False
 
             For i = 1 To spd
                 ' In add mode, only the new series is filled, so the loop runs once.
@@ -322,7 +322,7 @@ Module modSettingRMSData
 
                 'Set up the Y array
 
-                If giUniShort = 0 Or giDataSource = 1 Then
+                If giUniShort = UNIDIR Or giDataSource = SHIPMO7 Then
                     Call SetYRmsUni(chrtMainChart)
                 Else
                     Call SetYRmsScr(chrtMainChart)
@@ -344,8 +344,8 @@ Module modSettingStaticData
     Public Sub SetStatic(ByRef chrtMainChart As C1Chart)
         Dim j As Integer
 
-        ' Source 0 carries no static data.
-        If giDataSource = 0 Then
+        ' SHIPMO6 files carry no static data.
+        If giDataSource = SHIPMO6 Then
             MsgBox("No data available from ShipmoPC ver 2.x")
             Exit Sub
         End If
@@ -356,7 +356,7 @@ Module modSettingStaticData
         End If
 
         chrtMainChart.ChartGroups(0).ChartType = C1.Win.C1Chart.Chart2DTypeEnum.XYPlot
-        giPlot = 3
+        giPlot = STATIK
         Call EnableCombos(False, giPlot)
         Call SetYdefaults(chrtMainChart, 3)
 
@@ -379,7 +379,7 @@ Module modSettingStaticData
             chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).X(j - 1) = j - 1
         Next j
 
-        If glIout = 0 Then
+        If glIout = BRITISH Then
             ' A divisor of 1 keeps the label as given, since it already holds its units.
             Call StaticYdata(gfSectWeight, 1, "Weight / 1.00E+03 (lb)", chrtMainChart)
             Call StaticYdata(gfBuoyancy, 1, "Buoyancy / 1.00E+03 (lb)", chrtMainChart)
@@ -387,7 +387,7 @@ Module modSettingStaticData
             ' Shear and bending take their divisor from RangeStatic.
             Call StaticYdata(gfStillShear, RangeStatic(gfStillShear, chrtMainChart), "Shear", chrtMainChart)
             Call StaticYdata(gfStillBend, RangeStatic(gfStillBend, chrtMainChart), "Bending", chrtMainChart)
-        ElseIf glIout = 1 Then
+        ElseIf glIout = SIUNITS Then
             Call StaticYdata(gfSectWeight, 1, "Weight (tonnes)", chrtMainChart)
             Call StaticYdata(gfBuoyancy, 1, "Buoyancy (tonnes)", chrtMainChart)
             chrtMainChart.ChartArea.Axes("Y").AutoMax = True
@@ -406,7 +406,7 @@ Module modSettingStaticData
             End If
         Next j
 
-        If glIout = 0 Then
+        If glIout = BRITISH Then
             chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = "Buoyancy-Weight / 1.00E+03 (lb)"
         Else
             chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = "Buoyancy-Weight (tonnes)"
@@ -432,13 +432,13 @@ Module modSettingStaticData
         If lMult = 1 Then
             chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = sLabel
         ElseIf Left(sLabel, 1) = "S" Then
-            If glIout = 0 Then
+            If glIout = BRITISH Then
                 chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = sLabel & " / " & Format(lMult, "Scientific") & " (lb)"
             Else
                 chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = sLabel & " / " & Format(lMult, "Scientific") & " (N)"
             End If
         Else
-            If glIout = 0 Then
+            If glIout = BRITISH Then
                 chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = sLabel & " / " & Format(lMult, "Scientific") & " (ft-lb)"
             Else
                 chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = sLabel & " / " & Format(lMult, "Scientific") & " (N-m)"

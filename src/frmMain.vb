@@ -28,11 +28,11 @@ Public Class frmMain
             Me.Text = "PlotmoPC v" & Application.ProductVersion
 
             gbDataLoaded = False
-            giMagPhs = 0
-            giUniShort = 0
-            giMotLoad = 0
+            giMagPhs = MAGNITUDE
+            giUniShort = UNIDIR
+            giMotLoad = MOTION0
 
-            giPlot = 0
+            giPlot = RAO
 
             SetComboVis()
             InitRmsXindices()
@@ -50,7 +50,7 @@ Public Class frmMain
             radNew.Checked = True
             gbIgnoreEvent = False
 
-            giPlot = 0
+            giPlot = RAO
 
             SetForm()
             SetUnitLabels()
@@ -60,7 +60,7 @@ Public Class frmMain
             cboRespClickEvent()
 
             ' All four manual-setting flags start cleared.
-            For J = 0 To 3
+            For J = XMIN To YMAX
                 gbManSet(J) = False
             Next J
 
@@ -231,10 +231,10 @@ Public Class frmMain
 
         ' Modes are reset only after a successful read, so a failed open leaves the current plot
         ' state as it was.
-        giMagPhs = 0
-        giUniShort = 0
-        giMotLoad = 0
-        giPlot = 0
+        giMagPhs = MAGNITUDE
+        giUniShort = UNIDIR
+        giMotLoad = MOTION0
+        giPlot = RAO
 
         FillResponse(cboResp)
 
@@ -300,24 +300,23 @@ Public Class frmMain
         lblRAOWarn.Text = DefaultNote
 
         ResetChart(C1Chart1)
-        EnableCombos(True, 0)
+        EnableCombos(True, RAO)
         SetLoadComboVis(False)
         ' Station is offered on the X axis only for load RAOs; it is added back by the load menus.
         RemoveComboItem(cboXAxis, 4)
 
-        giMagPhs = 0
-        SetPlot(0)
+        giMagPhs = MAGNITUDE
+        SetPlot(MOTION0)
         SetRAO(C1Chart1)
         cboXAxis.SelectedIndex = 0
 
     End Sub
 
     ''' <summary>
-    ''' giPlot is 0 for RAO, 1 for RMS and 2 for polar plots; giMotLoad is 0 for motions, 1 for
-    ''' motions at a position other than the first, and 2 for loads. An omitted iNewPlot is 0, so
-    ''' SetPlot(0) selects an RAO plot.
+    ''' giPlot is RAO, RMS or POLAR; giMotLoad is MOTION0 for motions, MOTION1 for motions at a
+    ''' position other than the first, and LOADS for loads. An omitted iNewPlot is RAO.
     ''' </summary>
-    Public Sub SetPlot(ByVal iNewMotion As Integer, Optional ByVal iNewPlot As Integer = Nothing)
+    Public Sub SetPlot(ByVal iNewMotion As Integer, Optional ByVal iNewPlot As Integer = RAO)
 
         ' Nothing is reset, refilled or redrawn when neither mode changes, so picking the same
         ' menu twice leaves the chart alone.
@@ -343,12 +342,12 @@ Public Class frmMain
 
     Private Sub mnuRAOMotionPhase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRAOMotionPhase.Click
         lblRAOWarn.Text = DefaultNote
-        EnableCombos(True, 0)
+        EnableCombos(True, RAO)
         SetLoadComboVis(False)
         RemoveComboItem(cboXAxis, 4)
 
-        giMagPhs = 1
-        SetPlot(0)
+        giMagPhs = PHASE
+        SetPlot(MOTION0)
         SetRAO(C1Chart1)
         cboXAxis.SelectedIndex = 0
 
@@ -357,11 +356,11 @@ Public Class frmMain
     Private Sub mnuRAOLoadMag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRAOLoadMag.Click
         lblRAOWarn.Text = RAOMagnitudeNote
 
-        EnableCombos(True, 0)
+        EnableCombos(True, RAO)
         SetLoadComboVis(True)
 
-        giMagPhs = 0
-        SetPlot(2)
+        giMagPhs = MAGNITUDE
+        SetPlot(LOADS)
         SetRAO(C1Chart1)
         ' Added after SetRAO, so the X-axis combo keeps its earlier items while the chart is set
         ' up.
@@ -370,39 +369,37 @@ Public Class frmMain
 
     Private Sub mnuRAOLoadPhase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRAOLoadPhase.Click
         lblRAOWarn.Text = DefaultNote
-        EnableCombos(True, 0)
+        EnableCombos(True, RAO)
         SetLoadComboVis(True)
 
-        giMagPhs = 1
-        SetPlot(2)
+        giMagPhs = PHASE
+        SetPlot(LOADS)
         SetRAO(C1Chart1)
         AddComboItem(cboXAxis, 4, "Station")
 
     End Sub
 
     Private Sub mnuRMSMotionUni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRMSMotionUni.Click
-        ' Position 0 makes the position handler keep giMotLoad at 0, the motion case.
+        ' Position 0, the CG, makes the position handler keep giMotLoad at MOTION0.
         SetComboItem(cboPosition, 0) 'use this for arbitrary SCS
 
-        ' Arguments are unidirectional (0) or short-crested (1), motion (0) or load (2), and RMS
-        ' (1) or polar (2).
-        RMS_MenuSelect(0, 0, 1)
+        RMS_MenuSelect(UNIDIR, MOTION0, RMS)
 
     End Sub
 
     Private Sub mnuRMSMotionShort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRMSMotionShort.Click
         SetComboItem(cboPosition, 0) 'use this for arbitrary SCS
 
-        RMS_MenuSelect(1, 0, 1)
+        RMS_MenuSelect(SHCREST, MOTION0, RMS)
 
     End Sub
 
     Private Sub mnuRMSLoadUni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRMSLoadUni.Click
-        RMS_MenuSelect(0, 2, 1)
+        RMS_MenuSelect(UNIDIR, LOADS, RMS)
     End Sub
 
     Private Sub mnuRMSLoadShort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRMSLoadShort.Click
-        RMS_MenuSelect(1, 2, 1)
+        RMS_MenuSelect(SHCREST, LOADS, RMS)
 
     End Sub
 
@@ -410,24 +407,24 @@ Public Class frmMain
         ' gbPolarSpd becomes True only when the speed changes or the chart is cleared on a polar
         ' plot; every other selection clears it.
         gbPolarSpd = False
-        RMS_MenuSelect(0, 0, 2) 'v2.44
+        RMS_MenuSelect(UNIDIR, MOTION0, POLAR) 'v2.44
 
     End Sub
 
     Private Sub mnuPolarMotionShort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPolarMotionShort.Click
         gbPolarSpd = False
-        RMS_MenuSelect(1, 0, 2) 'v2.44
+        RMS_MenuSelect(SHCREST, MOTION0, POLAR) 'v2.44
 
     End Sub
 
     Private Sub mnuPolarLoadUni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPolarLoadUni.Click
         gbPolarSpd = False
-        RMS_MenuSelect(0, 2, 2)
+        RMS_MenuSelect(UNIDIR, LOADS, POLAR)
     End Sub
 
     Private Sub mnuPolarLoadShort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPolarLoadShort.Click
         gbPolarSpd = False
-        RMS_MenuSelect(1, 2, 2)
+        RMS_MenuSelect(SHCREST, LOADS, POLAR)
     End Sub
 
     Private Sub mnuStatic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStatic.Click
@@ -454,15 +451,15 @@ Public Class frmMain
 
         End If
 
-        If giPlot = 2 Then
+        If giPlot = POLAR Then
             gbPolarSpd = True ' vbp 2.7
         End If
 
-        If giPlot = 0 Then
+        If giPlot = RAO Then
             SetRaoControls("cboSpeed")
         End If
 
-        If giPlot = 1 Then
+        If giPlot = RMS Then
             SetRmsControls("cboSpeed")
         End If
 
@@ -485,25 +482,25 @@ Public Class frmMain
 
         SetUnitLabels()
 
-        ' Loads stay in mode 2 whatever the position; for motions, position 0 gives mode 0 and any
-        ' other gives mode 1.
-        If giMotLoad <> 2 Then
-            If giPos = 0 Then
-                SetPlot(0, giPlot)
+        ' Loads stay LOADS whatever the position; for motions, the CG gives MOTION0 and any other
+        ' position MOTION1.
+        If giMotLoad <> LOADS Then
+            If giPos = CG Then
+                SetPlot(MOTION0, giPlot)
             End If
 
-            If giPos <> 0 Then
-                SetPlot(1, giPlot)
+            If giPos <> CG Then
+                SetPlot(MOTION1, giPlot)
             End If
         Else
-            SetPlot(2, giPlot)
+            SetPlot(LOADS, giPlot)
         End If
 
-        If giPlot = 1 Then
+        If giPlot = RMS Then
             SetRMS(C1Chart1)
         End If
 
-        If giPlot = 2 Then
+        If giPlot = POLAR Then
             SetPolar(C1Chart1)
         End If
 
@@ -540,11 +537,11 @@ Public Class frmMain
 
         End If
 
-        If giPlot = 0 Then
+        If giPlot = RAO Then
             SetRaoControls("cboHead")
         End If
 
-        If giPlot = 1 Then
+        If giPlot = RMS Then
             SetRmsControls("cboHead")
 
         End If
@@ -585,7 +582,7 @@ Public Class frmMain
         End If
 
         ' Changing the X axis on an RAO plot re-enables overlaying.
-        If giPlot = 0 Then
+        If giPlot = RAO Then
             radAdd.Enabled = True
 
         End If
@@ -636,7 +633,7 @@ Public Class frmMain
         gbIgnoreEvent = False 'vbp 2.5
         radNewClickRoutine()
 
-        If giPlot = 2 Then
+        If giPlot = POLAR Then
             gbPolarSpd = True ' vbp 2.7
         End If
 

@@ -13,7 +13,7 @@ Module modClickRoutineOverrides
             .radNew.Checked = False
             gbIgnoreEvent = False
             .radAdd.Checked = True
-            If giPlot = MOTION0 Then
+            If giPlot = RAO Then
                 ' While adding curves, the other of magnitude and phase is disabled so overlaid
                 ' plots stay one kind.
                 If giMagPhs = MAGNITUDE Then .mnuRAOMotionPhase.Enabled = False
@@ -34,7 +34,7 @@ Module modClickRoutineOverrides
         If gbIgnoreEvent Then Exit Sub
 
         gbPolarSpd = False
-        If giPlot = MOTION0 Then SetRaoControls("cboResp")
+        If giPlot = RAO Then SetRaoControls("cboResp")
         SetUnitLabels()
         PlotSwitchboard()
     End Sub
@@ -58,7 +58,7 @@ Module modClickRoutineOverrides
         '----------------------------------------------------------
         If Not gbDataLoaded Then Exit Sub
         ' giPlot values with no branch here, such as STATIK, draw nothing.
-        If giPlot = MOTION0 Then SetRAO(frmMain.C1Chart1)
+        If giPlot = RAO Then SetRAO(frmMain.C1Chart1)
         If giPlot = RMS Then SetRMS(frmMain.C1Chart1)
         If giPlot = POLAR Then SetPolar(frmMain.C1Chart1)
     End Sub

@@ -1,11 +1,11 @@
 Module modRMS_RAO_POLARMenuSelect
 
     ''' <summary>
-    ''' Plot type 1 sets up an RMS chart and 2 a polar chart. SetPlot overwrites giMotLoad and
+    ''' Plot type RMS sets up an RMS chart and POLAR a polar chart. SetPlot overwrites giMotLoad and
     ''' giPlot, so anything that compares old and new values must run before it.
     ''' </summary>
     Sub RMS_MenuSelect(ByVal iWave As Integer, ByVal iNewMotLoad As Integer, ByVal iPlotType As Integer)
-        If iPlotType = 2 Then
+        If iPlotType = POLAR Then
             gbPolarSpd = False
         End If
         EnableCombos(True, iPlotType)
@@ -14,17 +14,17 @@ Module modRMS_RAO_POLARMenuSelect
         GetComboState()
         ResetChart(frmMain.C1Chart1)
         SetLoadComboVis(False)
-        If iPlotType = 1 Then SetRmsControls("")
+        If iPlotType = RMS Then SetRmsControls("")
         SetComboVis()
 
         'create the new X Axed label and set the min and mac
-        If iNewMotLoad = 0 Then       'new plot is motion
+        If iNewMotLoad = MOTION0 Then       'new plot is motion
 
             frmMain.C1Chart1.ChartArea.Axes("X").Reversed = False
-            ' giMotLoad 0 and 1 are both motion plots, chosen by whether position 0 is selected;
-            ' loads use 2.
-            If giPos = 0 Then SetPlot(0, iPlotType)
-            If giPos <> 0 Then SetPlot(1, iPlotType)
+            ' MOTION0 and MOTION1 are both motion plots, chosen by whether the CG is selected; loads
+            ' use LOADS.
+            If giPos = CG Then SetPlot(MOTION0, iPlotType)
+            If giPos <> CG Then SetPlot(MOTION1, iPlotType)
         Else  'new plot is loads
 
             If frmMain.cboXAxis.SelectedIndex <> 2 Then frmMain.C1Chart1.ChartArea.Axes("X").Reversed = False
@@ -32,12 +32,12 @@ Module modRMS_RAO_POLARMenuSelect
             ' giPlot that SetPlot replaces.
             Call MapResponse(iNewMotLoad, iPlotType)
 
-            SetPlot(2, iPlotType)
+            SetPlot(LOADS, iPlotType)
         End If
 
         FillPositions(frmMain.cboPosition) 'added v5.06
-        If iPlotType = 2 Then SetPolar(frmMain.C1Chart1)
-        If iPlotType = 1 Then SetRMS(frmMain.C1Chart1)
+        If iPlotType = POLAR Then SetPolar(frmMain.C1Chart1)
+        If iPlotType = RMS Then SetRMS(frmMain.C1Chart1)
 
     End Sub
 
@@ -47,13 +47,13 @@ Module modRMS_RAO_POLARMenuSelect
     'the location of heave loads slips between heave and sway
     Sub MapResponse(ByVal iNewMotLoad As Integer, ByVal iPlotType As Integer)
         Dim ik As Integer
-        ' Mapping runs only when staying on loads and switching to or from RAO (type 0), never for
-        ' type 3. Unlisted codes fall to 0.
-        If iNewMotLoad <> 2 Or giMotLoad <> 2 Then Exit Sub
-        If iPlotType = 3 Or giPlot = 3 Then Exit Sub
-        If iPlotType <> 0 And giPlot <> 0 Or iPlotType = 0 And giPlot = 0 Then Exit Sub
+        ' Mapping runs only when staying on loads and switching to or from RAO, never for
+        ' STATIK. Unlisted codes fall to 0.
+        If iNewMotLoad <> LOADS Or giMotLoad <> LOADS Then Exit Sub
+        If iPlotType = STATIK Or giPlot = STATIK Then Exit Sub
+        If iPlotType <> RAO And giPlot <> RAO Or iPlotType = RAO And giPlot = RAO Then Exit Sub
 
-        If iPlotType = 0 Then 'RAO have different map than rms
+        If iPlotType = RAO Then 'RAO have different map than rms
             'change motion response code to heave load and set combo
             If giResp = 0 Or giResp = 1 Then ik = 0
             If giResp = 2 Or giResp = 3 Then ik = 1
@@ -89,12 +89,12 @@ Module modRMS_RAO_POLARMenuSelect
         Dim iXaxisTemp As Integer
 
         ' Motions read the X axis choice before item 4 is removed from the combo.
-        If iNewMotLoad = 0 Then giXaxis = frmMain.cboXAxis.SelectedIndex
+        If iNewMotLoad = MOTION0 Then giXaxis = frmMain.cboXAxis.SelectedIndex
 
-        EnableCombos(True, 0)
+        EnableCombos(True, RAO)
 
         'don't allow frequency plot for loads yet
-        If iNewMotLoad = 0 Then
+        If iNewMotLoad = MOTION0 Then
             SetLoadComboVis(False)
             RemoveComboItem(frmMain.cboXAxis, 4)
         Else
@@ -108,10 +108,10 @@ Module modRMS_RAO_POLARMenuSelect
 
         giMagPhs = iMagPhase   'set giMagPhs after the radNewClick to what it was
         'map the response
-        MapResponse(iNewMotLoad, 0)
+        MapResponse(iNewMotLoad, RAO)
 
         'create the new X Axed label and set the min and mac
-        SetPlot(iNewMotLoad, 0)
+        SetPlot(iNewMotLoad, RAO)
         SetRAO(frmMain.C1Chart1)
 
         giXaxis = iXaxisTemp

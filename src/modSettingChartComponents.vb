@@ -71,15 +71,15 @@ Module modSettingChartComponents
 
 
     Sub StationPlot()
-        ' Type 3 keeps its own X axis. Types other than 0 and 1 only get the station axis here.
-        If giPlot <> 3 Then StationAxis(frmMain.C1Chart1)
-        If giPlot = 0 Then 'RAO
+        ' STATIK keeps its own X axis. Plots other than RAO and RMS only get the station axis here.
+        If giPlot <> STATIK Then StationAxis(frmMain.C1Chart1)
+        If giPlot = RAO Then 'RAO
             frmMain.cboFreq.Enabled = True
             frmMain.cboStation.Enabled = False
             Exit Sub
         End If
 
-        If giPlot = 1 Then 'RMS
+        If giPlot = RMS Then 'RMS
             frmMain.cboHead.Enabled = True
             frmMain.cboPosition.Enabled = False
             Exit Sub
@@ -167,7 +167,7 @@ Module modSettingChartComponents
             ' labelled as a single plot on the previous call.
             If glNPlots = 2 Then
                 'RAO Frequency Response in Regular Waves @ W
-                If giMotLoad = 2 Then 'for response with load
+                If giMotLoad = LOADS Then 'for response with load
                     frmMain.txtTitle2.Text = "RAO Frequency Response in Regular Waves"
                     If frmMain.cboStation.Enabled = True Or frmMain.cboFreq.Enabled = True Then
 
@@ -222,7 +222,7 @@ Module modSettingChartComponents
             frmMain.txtTitle2.Text = "RAO Frequency Response in Regular Waves"
 
             'RAO Frequency Response in Regular Waves @ W (or station)
-            If giMotLoad = 2 Then 'for response with load
+            If giMotLoad = LOADS Then 'for response with load
                 If frmMain.cboXAxis.SelectedIndex = 4 Then
                     frmMain.txtTitle2.Text = frmMain.txtTitle2.Text & " @ W freq=" & frmMain.cboFreq.SelectedItem.ToString
                 End If
@@ -310,7 +310,7 @@ Module modSettingChartComponents
         Dim iMajor As Integer
 
         'VARIFY Y Axis Now zero based  timeplot  (ADDED LATER RAO IS -?)
-        If giPlot = 2 Then fMin = 0
+        If giPlot = POLAR Then fMin = 0
 
         fYrange = fMax - fMin
         Call PolarRange(fYrange, fGridSpace, iMajor)

@@ -1,7 +1,7 @@
 Module modSettingFormControls
     ''' <summary>
     ''' GetComboState runs first so giTime matches cboTimeBase. A response must be selected, or
-    ''' SelectedItem.ToString fails. If glIout is neither 0 nor 1, the linear label keeps its
+    ''' SelectedItem.ToString fails. If glIout is neither BRITISH nor SIUNITS, the linear label keeps its
     ''' previous text.
     ''' </summary>
     Friend Sub SetUnitLabels()
@@ -13,11 +13,11 @@ Module modSettingFormControls
             Case "Roll", "Pitch", "Yaw"
                 frmMain.lblTimeBaseUnits.Text = "Degrees"
             Case "Surge", "Sway", "Heave"
-                If glIout = 0 Then frmMain.lblTimeBaseUnits.Text = "Feet"
-                If glIout = 1 Then frmMain.lblTimeBaseUnits.Text = "Meters"
+                If glIout = BRITISH Then frmMain.lblTimeBaseUnits.Text = "Feet"
+                If glIout = SIUNITS Then frmMain.lblTimeBaseUnits.Text = "Meters"
             Case Else
-                If glIout = 0 Then frmMain.lblTimeBaseUnits.Text = "Feet"
-                If glIout = 1 Then frmMain.lblTimeBaseUnits.Text = "Meters"
+                If glIout = BRITISH Then frmMain.lblTimeBaseUnits.Text = "Feet"
+                If glIout = SIUNITS Then frmMain.lblTimeBaseUnits.Text = "Meters"
         End Select
 
         If giTime = 1 Then frmMain.lblTimeBaseUnits.Text = frmMain.lblTimeBaseUnits.Text & "/sec."
@@ -88,7 +88,7 @@ Module modSettingFormControls
         'Fills Response Combo Box with values based on giMotLoad, giPlot and giDataSource settings
         cboResp.Items.Clear()
 
-        If giMotLoad = 0 Then
+        If giMotLoad = MOTION0 Then
 
             cboResp.Items.Add("Surge")
             cboResp.Items.Add("Sway")
@@ -99,7 +99,7 @@ Module modSettingFormControls
             cboResp.Items.Add("Rudder")
             cboResp.Items.Add("Stabilizer")
 
-        ElseIf giMotLoad = 1 Then
+        ElseIf giMotLoad = MOTION1 Then
 
             AddComboItem(cboResp, 1, "Vertical")
             AddComboItem(cboResp, 2, "Lateral")
@@ -111,10 +111,10 @@ Module modSettingFormControls
             AddComboItem(cboResp, 8, "Aft  Tipping")
             AddComboItem(cboResp, 9, "Lat.  Force Est.")
             AddComboItem(cboResp, 10, "Long. Force Est.")
-            ' VRQI appears only for giDataSource = 0.
-            If giDataSource = 0 Then AddComboItem(cboResp, 11, "VRQI")
+            ' VRQI appears only for giDataSource = SHIPMO6.
+            If giDataSource = SHIPMO6 Then AddComboItem(cboResp, 11, "VRQI")
 
-        ElseIf (giMotLoad = 2) And (giPlot = 0) Then
+        ElseIf (giMotLoad = LOADS) And (giPlot = RAO) Then
 
             AddComboItem(cboResp, 1, "Horizontal Shear")
             AddComboItem(cboResp, 2, "Vertical Shear")
@@ -122,7 +122,7 @@ Module modSettingFormControls
             AddComboItem(cboResp, 4, "Horizontal Bending")
             AddComboItem(cboResp, 5, "Torsional Moment")
 
-        ElseIf (giMotLoad = 2) And ((giPlot = 1) Or (giPlot = 2)) Then
+        ElseIf (giMotLoad = LOADS) And ((giPlot = RMS) Or (giPlot = POLAR)) Then
 
             AddComboItem(cboResp, 1, "Horizontal Shear")
             AddComboItem(cboResp, 2, "Horizontal Shear Vel.")
@@ -141,7 +141,7 @@ Module modSettingFormControls
         End If
 
     End Sub
-    Friend Sub EnableCombos(ByVal bState As Boolean, Optional ByVal iPlotType As Integer = 0)
+    Friend Sub EnableCombos(ByVal bState As Boolean, Optional ByVal iPlotType As Integer = RAO)
         'Sets criteria combos Enabled property to bState value
         'iPlotType is sent from Polar and RMS bar charts to disable ADD buttons
 
@@ -156,12 +156,12 @@ Module modSettingFormControls
             .cboTimeBase.Enabled = bState
             .cboXAxis.Enabled = bState
             .radNew.Enabled = bState
-            ' Plot type 2 turns off Add and Clear whatever bState is. Plot type 3 turns off only
+            ' Plot type POLAR turns off Add and Clear whatever bState is. STATIK turns off only
             ' Clear and leaves radAdd as it was.
-            If iPlotType = 2 Then
+            If iPlotType = POLAR Then
                 .radAdd.Enabled = False
                 .cmdClear.Enabled = False
-            ElseIf iPlotType = 3 Then
+            ElseIf iPlotType = STATIK Then
                 .cmdClear.Enabled = False
             Else
                 .radAdd.Enabled = bState
@@ -242,10 +242,10 @@ Module modSettingFormControls
 
             For i = 0 To giNsp - 1
 
-                If giDataSource = 0 Then
+                If giDataSource = SHIPMO6 Then
                     ' Speeds are evenly spaced, e.g. gfUkmin = 5, gfDuk = 5 gives 5, 10, 15 ...
                     .cboSpeed.Items.Add(CStr(gfUkmin + i * gfDuk))
-                ElseIf giDataSource = 1 Then
+                ElseIf giDataSource = SHIPMO7 Then
                     .cboSpeed.Items.Add(CStr(gfSpdKnot(i)))
                 Else
                     ' Any other source leaves the combo empty with no selection.
@@ -269,7 +269,7 @@ Module modSettingFormControls
             'clear positions from combo
             ClearPositions(.cboPosition)
 
-            If giMotLoad = 2 Then
+            If giMotLoad = LOADS Then
                 For i = 0 To giNstLoad - 1
                     cboPosition.Items.Add("Station " & gfXstLoad(i))
                 Next
@@ -329,7 +329,7 @@ Module modSettingFormControls
             AddComboItem(.cboXAxis, 1, "Encounter Frequency We")
             SetComboItem(.cboXAxis, 0)
 
-            If giDataSource = 1 Then    'software source file
+            If giDataSource = SHIPMO7 Then    'software source file
                 ' A non-zero gfAngle keeps only the short-crested menus. Zero keeps only the
                 ' unidirectional ones.
                 If gfAngle <> 0 Then
@@ -354,7 +354,7 @@ Module modSettingFormControls
                     .mnuRMSLoadUni.Text = "Loads at Positions - Unidirectional Seas"
                     .mnuRMSMotionUni.Text = "Motions at Positions - Unidirectional Seas"
                 End If
-                ' These entries exist only for giDataSource = 1. ClearPositions removes them
+                ' These entries exist only for giDataSource = SHIPMO7. ClearPositions removes them
                 ' again.
                 AddComboItem(.cboXAxis, 2, "WaveLength/ShipLength")
                 AddComboItem(.cboXAxis, 3, "Non-Dim Wave Frequency")
@@ -367,7 +367,7 @@ Module modSettingFormControls
 
             End If
 
-            If (giDataSource = 0) Or (giNstLoad = 0) Then 'software or source files that do not contain load data
+            If (giDataSource = SHIPMO6) Or (giNstLoad = 0) Then 'software or source files that do not contain load data
                 .mnuRAOLoadMag.Enabled = False
                 .mnuRAOLoadPhase.Enabled = False
                 .mnuRMSLoadUni.Enabled = False
@@ -423,7 +423,7 @@ Module modSettingFormControls
         'if sel load combos - fills values for freq and station number
         'if notSet, combos are disabled
 
-        If (giDataSource = 0) Or (giNstLoad = 0) Then Exit Sub
+        If (giDataSource = SHIPMO6) Or (giNstLoad = 0) Then Exit Sub
         Dim i As Integer
         With frmMain
             .cboFreq.Items.Clear()
@@ -467,7 +467,7 @@ Module modSettingFormControls
         With frmMain
             ' RAO plots show heading and X axis and hide sea state, position, spread and time
             ' base.
-            If giPlot = 0 Then  'RAO Data
+            If giPlot = RAO Then  'RAO Data
                 bHead = True
                 bSea = False
                 bTime = False
@@ -476,7 +476,7 @@ Module modSettingFormControls
                 bSea = True
                 bTime = True
 
-                If giMotLoad = 2 Then   'Polar Load
+                If giMotLoad = LOADS Then   'Polar Load
                     bHead = True
                     bTime = False
                     ' For polar load plots the X axis list is replaced with heading and station
@@ -505,7 +505,7 @@ Module modSettingFormControls
             .cboTimeBase.Visible = bTime
             .lblTimeBase.Visible = bTime
             .lblTimeBaseUnits.Visible = bTime
-            If giDataSource = 1 Then    'software source file
+            If giDataSource = SHIPMO7 Then    'software source file
                 .txtSpread.Enabled = False
 
                 ' With gfAngle = 0 the spread box stays hidden even when sea state is shown.
@@ -517,7 +517,7 @@ Module modSettingFormControls
                 .txtSpread.Enabled = True
             End If
             ' This runs last, so it hides the X axis even when bHead is True.
-            If (giMotLoad = 2) And (giPlot = 2) Then       'disable X Axis combo if Load & RMS Bar Chart
+            If (giMotLoad = LOADS) And (giPlot = POLAR) Then       'disable X Axis combo if Load & RMS Bar Chart
                 .cboXAxis.Visible = False
                 .lblXAxis.Visible = False
             End If
@@ -537,7 +537,7 @@ Module modSettingFormControls
 
         ' For bar charts the two text-box lines are put in front of the current chart header. Flag
         ' 0 does not clear the stored title here.
-        If giPlot = 2 Then
+        If giPlot = POLAR Then
             If iFlag = 1 Then
                 sTitle = frmMain.C1Chart1.Header.Text
                 sTitle = frmMain.txtTitle1.Text & Chr(13) & Chr(10) & frmMain.txtTitle2.Text & Chr(13) & Chr(10) & sTitle
@@ -611,12 +611,12 @@ Module modSettingFormControls
         Static sSpeedLabel As String
         Dim sYAxisTitle As String
         Dim sUniShort As String = ""
-        If giPlot <> 2 Then chrtMainChart.Header.Text = ""
+        If giPlot <> POLAR Then chrtMainChart.Header.Text = ""
 
         sYAxisTitle = chrtMainChart.ChartArea.Axes("Y").Text
 
-        If giUniShort = 1 Then sUniShort = "Short-Crested"
-        If giUniShort = 0 Then          'Unidirectional or Directional
+        If giUniShort = SHCREST Then sUniShort = "Short-Crested"
+        If giUniShort = UNIDIR Then          'Unidirectional or Directional
             sUniShort = "Unidirectional"
             If glIspec > 4 Then sUniShort = "Directional"
         End If
@@ -625,7 +625,7 @@ Module modSettingFormControls
             If glNPlots = 1 Then
                 'for single RMS plot, Fixed Property values are part of the Y Axis title Text
                 sYAxisTitle = frmMain.cboResp.SelectedItem.ToString & " "
-                If giMotLoad = 2 Then
+                If giMotLoad = LOADS Then
                     sYAxisTitle = sLoadLabel(sYAxisTitle)
 
                 Else
@@ -644,50 +644,50 @@ Module modSettingFormControls
 
                 'add sSpeedLabel to plot title
                 frmMain.txtTitle2.Text = frmMain.txtTitle2.Text & " at " & sSpeedLabel
-                If giPlot = 2 Then
+                If giPlot = POLAR Then
                     chrtMainChart.Header.Text = sYAxisTitle
                 End If
             End If
             ' Each enabled combo overwrites txtTitle2 and the label of series 0, so when several
-            ' are enabled the last one tested (heading) wins. For bar charts the giPlot = 2 block
+            ' are enabled the last one tested (heading) wins. For bar charts the giPlot = POLAR block
             ' then replaces them all.
             If glNPlots = 2 Then
                 'if criteria combo is enabled, find the fixed property text and add it to 
                 'GroupData Chart Label and Plot Title
 
                 If frmMain.cboPosition.Enabled = True Then
-                    If giMotLoad = 2 Then frmMain.txtTitle2.Text = "RMS Loads in "
-                    If giMotLoad <> 2 Then frmMain.txtTitle2.Text = "RMS Motions in "
+                    If giMotLoad = LOADS Then frmMain.txtTitle2.Text = "RMS Loads in "
+                    If giMotLoad <> LOADS Then frmMain.txtTitle2.Text = "RMS Motions in "
                     frmMain.txtTitle2.Text = frmMain.txtTitle2.Text & sUniShort & " Seas at " & sSpeedLabel & " with " & sSeaStLabel
 
                     .ChartData(0).Label = sPosLabel
 
                 End If
                 If frmMain.cboSpeed.Enabled = True Then
-                    If giMotLoad = 2 Then frmMain.txtTitle2.Text = "RMS Loads @ "
-                    If giMotLoad <> 2 Then frmMain.txtTitle2.Text = "RMS Motions @ "
+                    If giMotLoad = LOADS Then frmMain.txtTitle2.Text = "RMS Loads @ "
+                    If giMotLoad <> LOADS Then frmMain.txtTitle2.Text = "RMS Motions @ "
                     frmMain.txtTitle2.Text = frmMain.txtTitle2.Text & sPosLabel & " in " & sUniShort & " Seas with " & sSeaStLabel
 
                     .ChartData(0).Label = sSpeedLabel
                 End If
                 If frmMain.cboSeaState.Enabled = True Then
-                    If giMotLoad = 2 Then frmMain.txtTitle2.Text = "RMS Loads @ "
-                    If giMotLoad <> 2 Then frmMain.txtTitle2.Text = "RMS Motions @ "
+                    If giMotLoad = LOADS Then frmMain.txtTitle2.Text = "RMS Loads @ "
+                    If giMotLoad <> LOADS Then frmMain.txtTitle2.Text = "RMS Motions @ "
                     frmMain.txtTitle2.Text = frmMain.txtTitle2.Text & sPosLabel & " in " & sUniShort & " Seas at " & sSpeedLabel
 
                     .ChartData(0).Label = sSeaStLabel
 
                 End If
                 If frmMain.cboHead.Enabled = True Then
-                    If giMotLoad = 2 Then frmMain.txtTitle2.Text = "RMS Loads @ "
-                    If giMotLoad <> 2 Then frmMain.txtTitle2.Text = "RMS Motions @ "
+                    If giMotLoad = LOADS Then frmMain.txtTitle2.Text = "RMS Loads @ "
+                    If giMotLoad <> LOADS Then frmMain.txtTitle2.Text = "RMS Motions @ "
                     frmMain.txtTitle2.Text = frmMain.txtTitle2.Text & sPosLabel & " in " & sUniShort & " Seas with " & sSeaStLabel & " at " & sSpeedLabel
 
                     .ChartData(0).Label = sHeadLabel
                 End If
-                If giPlot = 2 Then
-                    If giMotLoad = 2 Then frmMain.txtTitle2.Text = "RMS Loads @ "
-                    If giMotLoad <> 2 Then frmMain.txtTitle2.Text = "RMS Motions @ "
+                If giPlot = POLAR Then
+                    If giMotLoad = LOADS Then frmMain.txtTitle2.Text = "RMS Loads @ "
+                    If giMotLoad <> LOADS Then frmMain.txtTitle2.Text = "RMS Motions @ "
                     frmMain.txtTitle2.Text = frmMain.txtTitle2.Text & sPosLabel & " in " & sUniShort & " Seas with " & sSeaStLabel
                     .ChartData(0).Label = sSpeedLabel
                 End If
@@ -698,7 +698,7 @@ Module modSettingFormControls
                 'for many plots, the label of the last item added
                 'is set from the enabled criteria combo
 
-                If giPlot = 2 Then
+                If giPlot = POLAR Then
                     If gbPolarSpd = False Then
                         ' The nth bar series is labelled with the nth speed in the list, e.g. the
                         ' third plot takes cboSpeed.Items(2). cboSpeed must hold at least glNPlots

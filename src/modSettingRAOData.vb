@@ -50,7 +50,7 @@ Public Sub SetRAO(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
         AddANewDataSeries(chrtMainChart, glNPlots)
 
         If frmMain.cboXAxis.SelectedIndex = 0 Then   'Frequency in Radians/Sec
-            WaveFreq(0, chrtMainChart)
+            WaveFreq(DIMEN, chrtMainChart)
         End If
 
         If frmMain.cboXAxis.SelectedIndex = 2 Then   'Wave Length / Ship Length
@@ -58,7 +58,7 @@ Public Sub SetRAO(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
         End If
 
         If frmMain.cboXAxis.SelectedIndex = 3 Then
-            WaveFreq(1, chrtMainChart) 'Non-Dimensional
+            WaveFreq(NODIM, chrtMainChart) 'Non-Dimensional
         End If
 
         If frmMain.cboXAxis.SelectedIndex = 4 Then   'Response Station
@@ -99,19 +99,19 @@ Public Sub SetRAO(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
     If frmMain.cboXAxis.SelectedIndex = 1 Then
         EncounterFreq(chrtMainChart)
 
-    ElseIf giMotLoad = 2 Then 'Loads
-        If giMagPhs = 0 Then 'Amp
+    ElseIf giMotLoad = LOADS Then 'Loads
+        If giMagPhs = MAGNITUDE Then 'Amp
             SetYRaoAmpLoad(chrtMainChart)
         End If
-        If giMagPhs = 1 Then 'Phase
+        If giMagPhs = PHASE Then 'Phase
             SetYRaoPhsLoad(chrtMainChart)
         End If
 
     Else 'Response
-        If giMagPhs = 0 Then 'Amp
+        If giMagPhs = MAGNITUDE Then 'Amp
             SetYRaoAmp(chrtMainChart)
         End If
-        If giMagPhs = 1 Then 'Phase
+        If giMagPhs = PHASE Then 'Phase
             SetYRaoPhs(chrtMainChart)
         End If
     End If
@@ -158,11 +158,11 @@ Sub EncounterFreq(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
         gfRaoXmin = 3.0E+38F
         gfRaoXmax = -3.0E+38F
 
-        If giMagPhs = 0 Then 'Amplitude 
+        If giMagPhs = MAGNITUDE Then 'Amplitude 
 
             SetYdefaults(chrtMainChart, 1)
 
-            If giMotLoad = 2 Then
+            If giMotLoad = LOADS Then
                 chrtMainChart.ChartArea.Axes("Y").Text = "Load Magnitude (Non-dimensional)"
             End If
 
@@ -170,7 +170,7 @@ Sub EncounterFreq(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
 
             SetYPhaseScale(chrtMainChart)
 
-            If giMotLoad = 2 Then 'Loads
+            If giMotLoad = LOADS Then 'Loads
                 chrtMainChart.ChartArea.Axes("Y").Text = "Load Phase (Non-dimensional)"
             End If
 
@@ -180,7 +180,7 @@ Sub EncounterFreq(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
 
     iPassStation = frmMain.cboStation.SelectedIndex
     ' As in the other setters, a -1 selection would fall outside the arrays, so nothing is plotted.
-    If giSpeed = -1 Or giHead = -1 Or giResp = -1 Or giMotLoad = 2 And iPassStation = -1 Then Exit Sub
+    If giSpeed = -1 Or giHead = -1 Or giResp = -1 Or giMotLoad = LOADS And iPassStation = -1 Then Exit Sub
 
     For iFreqPassCntr = 1 To giNw
 
@@ -190,15 +190,15 @@ Sub EncounterFreq(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
         Range_fV(fWe, gfRaoXmin, gfRaoXmax)
 
         'Get RAO data
-        If giMotLoad = 2 Then 'Loads
+        If giMotLoad = LOADS Then 'Loads
 
-            If giMagPhs = 0 Then fRaoYdata = gfRaoLoadAmp(giSpeed, giHead, iPassStation, giResp, iFreqPassCntr - 1) 'or display for station 1 currently
-            If giMagPhs = 1 Then fRaoYdata = gfRaoLoadPhs(giSpeed, giHead, iPassStation, giResp, iFreqPassCntr - 1) 'Phase
+            If giMagPhs = MAGNITUDE Then fRaoYdata = gfRaoLoadAmp(giSpeed, giHead, iPassStation, giResp, iFreqPassCntr - 1) 'or display for station 1 currently
+            If giMagPhs = PHASE Then fRaoYdata = gfRaoLoadPhs(giSpeed, giHead, iPassStation, giResp, iFreqPassCntr - 1) 'Phase
 
         Else 'RAO
 
-            If giMagPhs = 0 Then fRaoYdata = gfRaoAmp(giSpeed, giHead, giResp, iFreqPassCntr - 1)
-            If giMagPhs = 1 Then fRaoYdata = gfRaoPhs(giSpeed, giHead, giResp, iFreqPassCntr - 1)
+            If giMagPhs = MAGNITUDE Then fRaoYdata = gfRaoAmp(giSpeed, giHead, giResp, iFreqPassCntr - 1)
+            If giMagPhs = PHASE Then fRaoYdata = gfRaoPhs(giSpeed, giHead, giResp, iFreqPassCntr - 1)
 
         End If
 
@@ -233,12 +233,12 @@ Sub WaveFreq(ByVal iFlag As Integer, ByRef chrtMainChart As C1.Win.C1Chart.C1Cha
         .ChartArea.Axes("X").Reversed = False
 
         ' Full-ship data falls back to wave frequency, and this series gets no X data here.
-        If iFlag = 1 And giDataSource = 0 Then 'Non-Dimensional and Full Ship
+        If iFlag = NODIM And giDataSource = SHIPMO6 Then 'Non-Dimensional and Full Ship
             frmMain.cboXAxis.SelectedIndex = 0
             Exit Sub
         End If
 
-        If iFlag = 1 Then
+        If iFlag = NODIM Then
             ' Scale factor is sqrt(L/g) with standard gravity, making the axis omega*sqrt(L/g);
             ' for L = 100 m it is about 3.19 s, so 0.5 rad/s plots at about 1.60.
             fWave = Sqrt(MetricDistance(gfShipL) / GEE)
@@ -274,7 +274,7 @@ End Sub
 Private Sub WaveToShipRatio(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
 
     ' Full-ship data falls back to wave frequency, and this series gets no X data here.
-    If giDataSource = 0 Then 'Full ship Data, no load data
+    If giDataSource = SHIPMO6 Then 'Full ship Data, no load data
         frmMain.cboXAxis.SelectedIndex = 0
         Exit Sub
     End If

@@ -9,10 +9,10 @@ Module modVariousMathStringFunctions
     End Sub
 
     ''' <summary>
-    ''' With glIout = 0, metres are converted to feet. Otherwise the value is returned unchanged.
+    ''' With glIout = BRITISH, metres are converted to feet. Otherwise the value is returned unchanged.
     ''' </summary>
     Function MetricDistance(ByVal value As Single) As Single
-        If glIout = 0 Then
+        If glIout = BRITISH Then
             MetricDistance = CSng(value * FtoM)
         Else
             MetricDistance = value
@@ -79,7 +79,7 @@ Module modVariousMathStringFunctions
         iSigDig = (i - 1) * -1
     End Sub
     ''' <summary>
-    ''' "Bending Vel" with glIout = 1 gives "Bending Vel (kN-M/Sec)". Any other glIout adds only the
+    ''' "Bending Vel" with glIout = SIUNITS gives "Bending Vel (kN-M/Sec)". Any other glIout adds only the
     ''' closing part.
     ''' </summary>
     Function sLoadLabel(ByVal sTitle) As String
@@ -87,11 +87,11 @@ Module modVariousMathStringFunctions
         Dim sTextt As String
         sTextt = ""
         If InStr(1, sTitle, "Tor") > 0 Or InStr(1, sTitle, "Bend") > 0 Then
-            If glIout = 0 Then sTextt = " (1000lb-ft"
-            If glIout = 1 Then sTextt = " (kN-M"
+            If glIout = BRITISH Then sTextt = " (1000lb-ft"
+            If glIout = SIUNITS Then sTextt = " (kN-M"
         Else
-            If glIout = 0 Then sTextt = " (1000lb"
-            If glIout = 1 Then sTextt = " (kN"
+            If glIout = BRITISH Then sTextt = " (1000lb"
+            If glIout = SIUNITS Then sTextt = " (kN"
         End If
         If InStr(1, sTitle, "Vel") > 0 Then
             sTextt = sTextt & "/Sec)"

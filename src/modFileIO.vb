@@ -294,10 +294,9 @@ On Error GoTo 0
     End Sub
 
     ''' <summary>
-    ''' Limits are inclusive upper indices; the Object parameters rely on Option Strict Off for
-    ''' late-bound conversion.
+    ''' Limits are inclusive upper indices.
     ''' </summary>
-    Public Sub ReadRMS(ByVal i As Object, ByVal j As Object, ByVal klim As Object, ByVal llim As Object, ByVal mlim As Object)
+    Public Sub ReadRMS(ByVal i As Integer, ByVal j As Integer, ByVal klim As Integer, ByVal llim As Integer, ByVal mlim As Integer)
         Dim k As Integer
         Dim l As Integer
         Dim m As Integer
@@ -312,7 +311,7 @@ On Error GoTo 0
 
     End Sub
 
-    Public Sub ReadRMSx(ByVal i As Object, ByVal j As Object, ByVal klim As Object, ByVal llim As Object, ByVal mlim As Object)
+    Public Sub ReadRMSx(ByVal i As Integer, ByVal j As Integer, ByVal klim As Integer, ByVal llim As Integer, ByVal mlim As Integer)
         Dim k As Integer
         Dim l As Integer
         Dim m As Integer
@@ -326,7 +325,7 @@ On Error GoTo 0
         Next k
 
     End Sub
-    Public Sub ReadRmsLoad(ByVal i As Object, ByVal j As Object, ByVal klim As Object, ByVal llim As Object, ByVal mlim As Object)
+    Public Sub ReadRmsLoad(ByVal i As Integer, ByVal j As Integer, ByVal klim As Integer, ByVal llim As Integer, ByVal mlim As Integer)
         Dim k As Integer
         Dim l As Integer
         Dim m As Integer
@@ -341,7 +340,7 @@ On Error GoTo 0
 
     End Sub
 
-    Public Sub ReadRaoLoad(ByVal i As Object, ByVal jlim As Object, ByVal klim As Object, ByVal llim As Object, ByVal mlim As Object)
+    Public Sub ReadRaoLoad(ByVal i As Integer, ByVal jlim As Integer, ByVal klim As Integer, ByVal llim As Integer, ByVal mlim As Integer)
         Dim j As Integer
         Dim k As Integer
         Dim l As Integer

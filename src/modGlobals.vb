@@ -160,7 +160,7 @@ Module modGlobals
     Public giUniShort As Integer
 
     ' data Source SHIPMO6 or SHIPMO7
-    Public giDataSource As Object
+    Public giDataSource As Integer
     Public giMotLoad As Integer
     Public giPlot As Integer
     Public giPos As Integer

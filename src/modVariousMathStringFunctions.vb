@@ -82,7 +82,7 @@ Module modVariousMathStringFunctions
     ''' "Bending Vel" with glIout = SIUNITS gives "Bending Vel (kN-M/Sec)". Any other glIout adds only the
     ''' closing part.
     ''' </summary>
-    Function sLoadLabel(ByVal sTitle) As String
+    Function sLoadLabel(ByVal sTitle As String) As String
         'Adds units to the string where needed
         Dim sTextt As String
         sTextt = ""

@@ -125,11 +125,7 @@ Public Class frmMain
         Dim sFile As String
 
         ' remove the quotes around quoted strings in the command line string
-        Dim s As String = sLine
-        If s.Contains("""") Then
-            s = s.Replace("""", "")
-            sLine = s
-        End If
+        sLine = sLine.Replace("""", "")
         lExt = InStr(UCase(sLine), ".PL7") + InStr(UCase(sLine), ".BIN")
 
         ' The separator is looked for after the extension, so spaces in a path stay in the file name.
@@ -154,15 +150,10 @@ Public Class frmMain
 
         End If
 
-        Dim iRet As Integer
-        ' iRet is always 0 here, so the file is always read. A zero return from Read7File is
-        ' treated as a failed read.
-        If iRet = 0 Then
-            iRet = Read7File(sFile)
-            If iRet = 0 Then
-                MsgBox("Could not read default file: " & sFile & "  Please load a data file.")
-                Exit Sub
-            End If
+        ' A zero return from Read7File is treated as a failed read.
+        If Read7File(sFile) = 0 Then
+            MsgBox("Could not read default file: " & sFile & "  Please load a data file.")
+            Exit Sub
         End If
     End Sub
 
@@ -218,9 +209,7 @@ Public Class frmMain
 
         Cursor.Current = Cursors.WaitCursor
 
-        If iRet = 0 Then
-            iRet = Read7File(sFile)
-        End If
+        iRet = Read7File(sFile)
 
         Cursor.Current = Cursors.Default
 

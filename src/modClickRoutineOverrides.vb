@@ -3,7 +3,6 @@ Option Explicit On
 Module modClickRoutineOverrides
 
     Sub radAddClickRoutine()
-        Dim i As Integer
 
         If gbIgnoreEvent Then Exit Sub
         With frmMain
@@ -25,7 +24,6 @@ Module modClickRoutineOverrides
                 .cboResp.Enabled = False
                 .cboTimeBase.Enabled = False
                 .cboXAxis.Enabled = False
-                i = .cboResp.SelectedIndex
             End If
         End With
     End Sub

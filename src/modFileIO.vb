@@ -16,8 +16,6 @@ Module modFileIO
                        String) As Integer
         Dim j As Integer
         Dim k As Integer
-        Dim m As Integer
-        Dim s1 As String = ""
 
         '----------------------------------------------------------
         ' Opens ShipMo6 files
@@ -102,13 +100,9 @@ On Error GoTo 0
                        String) As Integer
         Dim j As Integer
         Dim k As Integer
-        Dim l As Integer
         Dim s1 As String
         Dim s2 As String
         Dim s3 As String
-        Dim s4 As String
-        Dim s5 As String
-        Dim iDummy As Long
         ' For the moment just loads the data : no other checking
         '----------------------------------------------------------
         ' Opens ShipMo7 files

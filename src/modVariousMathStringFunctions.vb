@@ -132,10 +132,8 @@ Module modVariousMathStringFunctions
         'NOTE This function was used to generate the yminor axis
         ' when data was exported. Based on the existing yorg axis
         Dim dRangeMax As Double
-        Dim dCurrent As Double
         dRangeMax = Math.Abs(chrtMainChart.ChartArea.Axes("Y").Max)
-        dCurrent = MaxRangeStatic(fVar, dRangeMax)
-        RangeStatic = dCurrent
+        RangeStatic = MaxRangeStatic(fVar, dRangeMax)
     End Function
 
 End Module

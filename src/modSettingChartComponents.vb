@@ -148,11 +148,11 @@ Module modSettingChartComponents
     ''' are Nothing, and &amp; treats that as an empty string.
     ''' </summary>
     Sub SetRaoLegends(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart, ByRef frmMain As frmMain)
-        Static g_Head As String
-        Static g_Freq As String
-        Static g_Stat As String
-        Static g_Resp As String
-        Static g_Speed As String
+        Static sHeadLabel As String
+        Static sFreqLabel As String
+        Static sStatLabel As String
+        Static sRespLabel As String
+        Static sSpeedLabel As String
         Dim sYaxisTitle As String
 
         chrtMainChart.Header.Text = ""
@@ -182,23 +182,23 @@ Module modSettingChartComponents
                 'bodes only
 
                 If frmMain.cboResp.Enabled = True Then
-                    sYaxisTitle = sYaxisTitle & " @ " & g_Speed & ", " & g_Head
-                    .ChartData(0).Label = g_Resp
+                    sYaxisTitle = sYaxisTitle & " @ " & sSpeedLabel & ", " & sHeadLabel
+                    .ChartData(0).Label = sRespLabel
                 Else
-                    sYaxisTitle = g_Resp & " " & sYaxisTitle
+                    sYaxisTitle = sRespLabel & " " & sYaxisTitle
 
                     If frmMain.cboHead.Enabled = True Then
-                        sYaxisTitle = sYaxisTitle & " @ " & g_Speed
-                        .ChartData(0).Label = g_Head
+                        sYaxisTitle = sYaxisTitle & " @ " & sSpeedLabel
+                        .ChartData(0).Label = sHeadLabel
                     ElseIf frmMain.cboSpeed.Enabled = True Then
-                        sYaxisTitle = sYaxisTitle & " @ " & g_Head
-                        .ChartData(0).Label = g_Speed
+                        sYaxisTitle = sYaxisTitle & " @ " & sHeadLabel
+                        .ChartData(0).Label = sSpeedLabel
                     ElseIf frmMain.cboFreq.Enabled = True Then
-                        .ChartData(0).Label = g_Freq
-                        sYaxisTitle = sYaxisTitle & " @ " & g_Speed & ", " & g_Head
+                        .ChartData(0).Label = sFreqLabel
+                        sYaxisTitle = sYaxisTitle & " @ " & sSpeedLabel & ", " & sHeadLabel
                     ElseIf frmMain.cboStation.Enabled = True Then
-                        sYaxisTitle = sYaxisTitle & " @ " & g_Speed & ", " & g_Head
-                        .ChartData(0).Label = g_Stat
+                        sYaxisTitle = sYaxisTitle & " @ " & sSpeedLabel & ", " & sHeadLabel
+                        .ChartData(0).Label = sStatLabel
                     End If
 
                 End If
@@ -212,11 +212,11 @@ Module modSettingChartComponents
 
         ' Response, speed and heading must have a selection here. Frequency and station are read
         ' only when selected.
-        g_Resp = frmMain.cboResp.SelectedItem.ToString
-        g_Speed = frmMain.cboSpeed.SelectedItem.ToString & " kt"
-        g_Head = frmMain.cboHead.SelectedItem.ToString & " deg"
-        If Not (frmMain.cboFreq.SelectedItem Is Nothing) Then g_Freq = "w=" & frmMain.cboFreq.SelectedItem.ToString
-        If Not (frmMain.cboStation.SelectedItem Is Nothing) Then g_Stat = "Stat." & frmMain.cboStation.SelectedItem.ToString
+        sRespLabel = frmMain.cboResp.SelectedItem.ToString
+        sSpeedLabel = frmMain.cboSpeed.SelectedItem.ToString & " kt"
+        sHeadLabel = frmMain.cboHead.SelectedItem.ToString & " deg"
+        If Not (frmMain.cboFreq.SelectedItem Is Nothing) Then sFreqLabel = "w=" & frmMain.cboFreq.SelectedItem.ToString
+        If Not (frmMain.cboStation.SelectedItem Is Nothing) Then sStatLabel = "Stat." & frmMain.cboStation.SelectedItem.ToString
 
         If glNPlots = 1 Then
             frmMain.txtTitle2.Text = "RAO Frequency Response in Regular Waves"
@@ -232,29 +232,29 @@ Module modSettingChartComponents
             End If
 
             'bodes only
-            chrtMainChart.ChartGroups(0).ChartData(0).Label = g_Resp & ", " & g_Speed & ", " & g_Head
+            chrtMainChart.ChartGroups(0).ChartData(0).Label = sRespLabel & ", " & sSpeedLabel & ", " & sHeadLabel
             chrtMainChart.Legend.Visible = True
         Else
             ' Later checks override earlier ones. If several combos are enabled, the last in the
             ' order response, speed, heading, frequency, station names the newest series.
             If frmMain.cboResp.Enabled = True Then
-                chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = g_Resp
+                chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = sRespLabel
             End If
 
             If frmMain.cboSpeed.Enabled = True Then
-                chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = g_Speed
+                chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = sSpeedLabel
             End If
 
             If frmMain.cboHead.Enabled = True Then
-                chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = g_Head
+                chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = sHeadLabel
             End If
 
             If frmMain.cboFreq.Enabled = True Then
-                chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = g_Freq
+                chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = sFreqLabel
             End If
 
             If frmMain.cboStation.Enabled = True Then
-                chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = g_Stat
+                chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).Label = sStatLabel
             End If
         End If
 

@@ -6,8 +6,8 @@ Imports System.Math
 Imports System.Windows.Forms
 
 Module modSettingRAOData
-Private gfRaoXmax As Single
-Private gfRaoXmin As Single
+Private fRaoXmax As Single
+Private fRaoXmin As Single
 
 Public Sub SetRAO(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
 
@@ -155,8 +155,8 @@ Sub EncounterFreq(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
 
         ' Bounds are reset only for the first curve, so overlaid encounter curves widen one shared
         ' X range.
-        gfRaoXmin = 3.0E+38F
-        gfRaoXmax = -3.0E+38F
+        fRaoXmin = 3.0E+38F
+        fRaoXmax = -3.0E+38F
 
         If giMagPhs = MAGNITUDE Then 'Amplitude 
 
@@ -187,7 +187,7 @@ Sub EncounterFreq(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
         fWe = WeFun(gfWmin + (iFreqPassCntr - 1) * gfDw)
 
         chrtMainChart.ChartGroups(0).ChartData(glNPlots - 1).X(iFreqPassCntr - 1) = fWe
-        Range_fV(fWe, gfRaoXmin, gfRaoXmax)
+        Range_fV(fWe, fRaoXmin, fRaoXmax)
 
         'Get RAO data
         If giMotLoad = LOADS Then 'Loads
@@ -210,7 +210,7 @@ Sub EncounterFreq(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
 
     Next iFreqPassCntr
 
-    FreqXAxis(gfRaoXmin, gfRaoXmax, chrtMainChart)
+    FreqXAxis(fRaoXmin, fRaoXmax, chrtMainChart)
 
 End Sub
 
@@ -222,11 +222,8 @@ Sub WaveFreq(ByVal iFlag As Integer, ByRef chrtMainChart As C1.Win.C1Chart.C1Cha
     Dim iFreqPassCntr As Integer
     Dim fWave As Double
     Dim fWaveSngl As Single
-    ' fMax starts at the large value and fills the same argument slot that gfRaoXmin fills in
-    ' EncounterFreq, so after the loop it holds the lower bound and fMin the upper; FreqXAxis
-    ' receives them in that order.
-    Dim fMax As Single
     Dim fMin As Single
+    Dim fMax As Single
 
     With chrtMainChart
 
@@ -248,11 +245,11 @@ Sub WaveFreq(ByVal iFlag As Integer, ByRef chrtMainChart As C1.Win.C1Chart.C1Cha
             .ChartArea.Axes("X").Text = "Wave Frequency"
         End If
 
-        fMax = 3.0E+38F
-        fMin = -3.0E+38F
+        fMin = 3.0E+38F
+        fMax = -3.0E+38F
 
         ' The later FreqXAxis call passes the range of the scaled values, which differs from this
-        ' one when iFlag is 1.
+        ' one when iFlag is NODIM.
         FreqXAxis(gfWmin, gfWmin + (giNw - 1) * gfDw, chrtMainChart)
 
         .ChartGroups(0).ChartData(glNPlots - 1).PointData.Length = giNw
@@ -262,12 +259,12 @@ Sub WaveFreq(ByVal iFlag As Integer, ByRef chrtMainChart As C1.Win.C1Chart.C1Cha
             ' 0.2, 0.3, 0.4, each times fWave.
             fWaveSngl = fWave * (gfWmin + (iFreqPassCntr - 1) * gfDw)
             .ChartGroups(0).ChartData(glNPlots - 1).X(iFreqPassCntr - 1) = fWaveSngl
-            Range_fV(fWaveSngl, fMax, fMin)
+            Range_fV(fWaveSngl, fMin, fMax)
         Next iFreqPassCntr
 
     End With
 
-    FreqXAxis(fMax, fMin, chrtMainChart)
+    FreqXAxis(fMin, fMax, chrtMainChart)
 
 End Sub
 
@@ -298,8 +295,8 @@ Public Sub SetYRaoPhsLoad(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
     'Loads
 
     Dim iFreqPassCntr As Integer
-    Dim iStationNumber_LoadUnits As Integer
-    Dim iStationNumber As Integer
+    Dim iStation As Integer
+    Dim iFreq As Integer
     Dim iPassStation As Integer
 
     ' A -1 subscript would fall outside the response arrays, so nothing is plotted until speed,
@@ -319,18 +316,18 @@ Public Sub SetYRaoPhsLoad(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
 
         ' In station mode cboFreq picks the frequency index, the last array subscript, while the
         ' loop walks the stations.
-        iStationNumber = frmMain.cboFreq.SelectedIndex
+        iFreq = frmMain.cboFreq.SelectedIndex
 
         If gbFP0 Then 'Station 1 is 2nd point. Station 10 is 1st point
-            For iStationNumber_LoadUnits = 0 To giNstLoad - 1
-                SetYdata(iStationNumber_LoadUnits, gfRaoLoadPhs(giSpeed, giHead, iStationNumber_LoadUnits, giResp, iStationNumber), chrtMainChart)
-            Next iStationNumber_LoadUnits
+            For iStation = 0 To giNstLoad - 1
+                SetYdata(iStation, gfRaoLoadPhs(giSpeed, giHead, iStation, giResp, iFreq), chrtMainChart)
+            Next iStation
         Else 'Station 10 is 1st point. Station 1 is last point
-            For iStationNumber_LoadUnits = 0 To giNstLoad - 1
+            For iStation = 0 To giNstLoad - 1
                 ' Reverses point order: with giNstLoad = 11, station 0 is written to point 10 and
                 ' station 10 to point 0.
-                SetYdata(giNstLoad - 1 - iStationNumber_LoadUnits, gfRaoLoadPhs(giSpeed, giHead, iStationNumber_LoadUnits, giResp, iStationNumber), chrtMainChart)
-            Next iStationNumber_LoadUnits
+                SetYdata(giNstLoad - 1 - iStation, gfRaoLoadPhs(giSpeed, giHead, iStation, giResp, iFreq), chrtMainChart)
+            Next iStation
         End If
 
         Exit Sub
@@ -366,8 +363,8 @@ Public Sub SetYRaoAmpLoad(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
 
     'Loads
     Dim iFreqPassCntr As Integer
-    Dim iStationNumber_LoadUnits As Integer
-    Dim iStationNumber As Integer
+    Dim iStation As Integer
+    Dim iFreq As Integer
     Dim iPassStation As Integer
 
     If giSpeed = -1 Or giHead = -1 Or giResp = -1 Then
@@ -385,16 +382,16 @@ Public Sub SetYRaoAmpLoad(ByRef chrtMainChart As C1.Win.C1Chart.C1Chart)
 
         If .cboXAxis.SelectedIndex = 4 Then 'Station
 
-            iStationNumber = .cboFreq.SelectedIndex
+            iFreq = .cboFreq.SelectedIndex
 
             If gbFP0 Then 'Station 1 is 2nd point. Station 10 is 1st point
-                For iStationNumber_LoadUnits = 0 To giNstLoad - 1
-                    SetYdata(iStationNumber_LoadUnits, gfRaoLoadAmp(giSpeed, giHead, iStationNumber_LoadUnits, giResp, iStationNumber), chrtMainChart)
-                Next iStationNumber_LoadUnits
+                For iStation = 0 To giNstLoad - 1
+                    SetYdata(iStation, gfRaoLoadAmp(giSpeed, giHead, iStation, giResp, iFreq), chrtMainChart)
+                Next iStation
             Else 'Station 10 is 1st point. Station 1 is last point
-                For iStationNumber_LoadUnits = 0 To giNstLoad - 1
-                    SetYdata(giNstLoad - 1 - iStationNumber_LoadUnits, gfRaoLoadAmp(giSpeed, giHead, iStationNumber_LoadUnits, giResp, iStationNumber), chrtMainChart)
-                Next iStationNumber_LoadUnits
+                For iStation = 0 To giNstLoad - 1
+                    SetYdata(giNstLoad - 1 - iStation, gfRaoLoadAmp(giSpeed, giHead, iStation, giResp, iFreq), chrtMainChart)
+                Next iStation
             End If
 
         Else

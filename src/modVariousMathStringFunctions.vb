@@ -18,9 +18,9 @@ Module modVariousMathStringFunctions
             MetricDistance = value
         End If
     End Function
-    Public Sub Range_fV(ByVal dVal1 As Single, ByRef dVmin As Single, ByRef dVmax As Single)
-        If dVal1 < dVmin Then dVmin = dVal1
-        If dVal1 > dVmax Then dVmax = dVal1
+    Public Sub Range_fV(ByVal fVal As Single, ByRef fVmin As Single, ByRef fVmax As Single)
+        If fVal < fVmin Then fVmin = fVal
+        If fVal > fVmax Then fVmax = fVal
     End Sub
     Public Function LenRatioFun(ByVal w As Double) As Double
         LenRatioFun = 2 * PI * GEE / (MetricDistance(gfShipL) * w * w)
@@ -29,18 +29,18 @@ Module modVariousMathStringFunctions
     ''' Encounter frequency is w - w^2 U cos(heading) / g. Example: w = 0.5 at 10 knots and heading
     ''' 0 gives 0.369. At zero speed the heading is never read.
     ''' </summary>
-    Public Function WeFun(ByVal dVal As Single) As Single
-        Dim dSpeed As Single, dHead As Single, dTerm As Single
-        dSpeed = CSng(frmMain.cboSpeed.SelectedItem.ToString)
-        If dSpeed = 0 Then
-            WeFun = dVal
+    Public Function WeFun(ByVal fVal As Single) As Single
+        Dim fSpeed As Single, fHead As Single, fTerm As Single
+        fSpeed = CSng(frmMain.cboSpeed.SelectedItem.ToString)
+        If fSpeed = 0 Then
+            WeFun = fVal
             Exit Function
         End If
-        dSpeed = CSng(dSpeed * 0.5148072)           'Knots to Meter/Sec
-        dHead = CSng(frmMain.cboHead.SelectedItem.ToString)
-        dHead = CSng(Math.Cos(DtoRad * dHead))
-        dTerm = CSng(dHead * dSpeed * dVal * dVal / GEE)
-        WeFun = dVal - dTerm
+        fSpeed = CSng(fSpeed * 0.5148072)           'Knots to Meter/Sec
+        fHead = CSng(frmMain.cboHead.SelectedItem.ToString)
+        fHead = CSng(Math.Cos(DtoRad * fHead))
+        fTerm = CSng(fHead * fSpeed * fVal * fVal / GEE)
+        WeFun = fVal - fTerm
         Exit Function
     End Function
     ''' <summary>
@@ -79,26 +79,26 @@ Module modVariousMathStringFunctions
         iSigDig = (i - 1) * -1
     End Sub
     ''' <summary>
-    ''' "Bending Vel" with glIout = SIUNITS gives "Bending Vel (kN-M/Sec)". Any other glIout adds only the
-    ''' closing part.
+    ''' "Bending Vel" with glIout = SIUNITS gives "Bending Vel (kN-M/Sec)". Any other glIout adds
+    ''' only the closing part.
     ''' </summary>
     Function sLoadLabel(ByVal sTitle As String) As String
         'Adds units to the string where needed
-        Dim sTextt As String
-        sTextt = ""
+        Dim sUnits As String
+        sUnits = ""
         If InStr(1, sTitle, "Tor") > 0 Or InStr(1, sTitle, "Bend") > 0 Then
-            If glIout = BRITISH Then sTextt = " (1000lb-ft"
-            If glIout = SIUNITS Then sTextt = " (kN-M"
+            If glIout = BRITISH Then sUnits = " (1000lb-ft"
+            If glIout = SIUNITS Then sUnits = " (kN-M"
         Else
-            If glIout = BRITISH Then sTextt = " (1000lb"
-            If glIout = SIUNITS Then sTextt = " (kN"
+            If glIout = BRITISH Then sUnits = " (1000lb"
+            If glIout = SIUNITS Then sUnits = " (kN"
         End If
         If InStr(1, sTitle, "Vel") > 0 Then
-            sTextt = sTextt & "/Sec)"
+            sUnits = sUnits & "/Sec)"
         Else
-            sTextt = sTextt & ")"
+            sUnits = sUnits & ")"
         End If
-        sLoadLabel = sTitle & sTextt
+        sLoadLabel = sTitle & sUnits
     End Function
 
     ''' <summary>

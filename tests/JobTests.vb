@@ -1,5 +1,6 @@
 ''' <summary>
-''' One test a job of ../shared/JOBS.md, through frmMain's default instance as the program joins it.
+''' One test for each thing the user does with Plotmo, through frmMain's default instance as the
+''' program joins it.
 ''' </summary>
 Public Class JobTests
 

@@ -527,28 +527,28 @@ Module modSettingFormControls
     End Sub
 
     ''' <summary>
-    ''' sTitle is Static, so flag values other than 0 and 1 return the previous title. Lines are
-    ''' joined with CR LF.
+    ''' sChartTitle is Static, so flag values other than 0 and 1 return the previous title. Lines
+    ''' are joined with CR LF.
     ''' </summary>
     Friend Function SetTitle(ByVal iFlag As Integer) As String
         'builds the title from the Chart Title and Subtitle
         'if flag = 0 then remove both lines from original title
-        Static sTitle As String
+        Static sChartTitle As String
 
         ' For bar charts the two text-box lines are put in front of the current chart header. Flag
         ' 0 does not clear the stored title here.
         If giPlot = POLAR Then
             If iFlag = 1 Then
-                sTitle = frmMain.C1Chart1.Header.Text
-                sTitle = frmMain.txtTitle1.Text & Chr(13) & Chr(10) & frmMain.txtTitle2.Text & Chr(13) & Chr(10) & sTitle
+                sChartTitle = frmMain.C1Chart1.Header.Text
+                sChartTitle = frmMain.txtTitle1.Text & vbCrLf & frmMain.txtTitle2.Text & vbCrLf & sChartTitle
             End If
         Else
 
-            If iFlag = 0 Then sTitle = ""
-            If iFlag = 1 Then sTitle = frmMain.txtTitle1.Text & Chr(13) & Chr(10) & frmMain.txtTitle2.Text
+            If iFlag = 0 Then sChartTitle = ""
+            If iFlag = 1 Then sChartTitle = frmMain.txtTitle1.Text & vbCrLf & frmMain.txtTitle2.Text
         End If
 
-        Return sTitle
+        Return sChartTitle
     End Function
 
     Friend Sub SetRmsControls(ByVal sName As String)

@@ -26,7 +26,6 @@ Module modShortCrestCalcs
         Dim j1 As Integer, j2 As Integer
         Dim iNdOut As Integer, iNdIn As Integer, iRows As Integer
         Dim fPositionSpread As Single
-        Dim iRetVal As Integer
         iNdOut = 73
         fDirInc = 360 / (iNdOut - 1)
         For j1 = 0 To iNdOut - 1
@@ -87,7 +86,7 @@ Module modShortCrestCalcs
 
         ' This call only builds coefficients, which are kept in iSpline's static arrays. The loop
         ' below relies on them, so nothing may reinitialise iSpline before it ends.
-        iRetVal = iSpline(0, iRows, fYY, fYYx, 0, fXXin, fWrk)            'Initialize the Spline or take first and last derivatives
+        iSpline(0, iRows, fYY, fYYx, 0, fXXin, fWrk)            'Initialize the Spline or take first and last derivatives
 
         For j1 = 0 To iNdOut - 1        'Loop on Output directions
             For j2 = 0 To iNdIn - 1     'Loop on Input Spread Directions
@@ -96,7 +95,7 @@ Module modShortCrestCalcs
                 fXX(j2) = Math.Abs(((j1 + j2) + 1.0) * fDirInc - fPositionSpread)
                 If fXX(j2) > 360 Then fXX(j2) = fXX(j2) - 360
             Next j2
-            iRetVal = iSpline(1, iRows, fYY, fYYx, iNdIn, fXX, fWrk)
+            iSpline(1, iRows, fYY, fYYx, iNdIn, fXX, fWrk)
             fSpreadWt(j1) = 0
             ' Squares are weighted and the root is taken after, which gives an RMS over the
             ' spread.
@@ -108,12 +107,11 @@ Module modShortCrestCalcs
 
         ' This call replaces the heading-knot coefficients, so it must come after the loop.
         ' gfPsdir must lie within 0..360.
-        iRetVal = iSpline(0, iNdOut, fXXin, fSpreadWt, giNsd, gfPsdir, fWrk)
+        iSpline(0, iNdOut, fXXin, fSpreadWt, giNsd, gfPsdir, fWrk)
 
         For j1 = 0 To giNsd - 1
             gfShortCrest(j1) = fWrk(j1)
         Next j1
-        Exit Sub
 
     End Sub
 

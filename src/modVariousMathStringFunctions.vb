@@ -41,7 +41,6 @@ Module modVariousMathStringFunctions
         fHead = CSng(Math.Cos(DtoRad * fHead))
         fTerm = CSng(fHead * fSpeed * fVal * fVal / GEE)
         WeFun = fVal - fTerm
-        Exit Function
     End Function
     ''' <summary>
     ''' The last true test wins. Example: 37 gives spacing 2 with 0 decimals, and 3.7 gives spacing
